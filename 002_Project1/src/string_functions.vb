@@ -1,0 +1,42 @@
+Imports VB = Microsoft.VisualBasic
+Module string_functions
+    ''' <summary>
+    ''' "C:\dir\a.dcl" has its last backslash at 7 of 12, so Right 5 gives "a.dcl". With no
+    ''' backslash the whole string is returned.
+    ''' </summary>
+    Function getFileNameFromFullPath(ByVal inFilePathAndNameStr As String) As String
+
+        Dim slashLocation As Integer
+        Dim totLen As Integer
+        Dim tempStr As String
+
+        If VB.Len(inFilePathAndNameStr) = 0 Then
+            getFileNameFromFullPath = ""
+            Exit Function
+        End If
+
+        tempStr = inFilePathAndNameStr
+        slashLocation = InStrRev(tempStr, "\")
+        totLen = VB.Len(tempStr)
+        tempStr = VB.Right(tempStr, totLen - slashLocation)
+        getFileNameFromFullPath = tempStr
+    End Function
+    ''' <summary>
+    ''' The result keeps the trailing backslash, e.g. "C:\dir\". With no backslash it is "".
+    ''' </summary>
+    Function getFilePathFromFullPath(ByVal inFilePathAndNameStr As String) As String
+
+        Dim slashLocation As Integer
+        Dim tempStr As String
+
+        If VB.Len(inFilePathAndNameStr) = 0 Then
+            getFilePathFromFullPath = ""
+            Exit Function
+        End If
+
+        tempStr = inFilePathAndNameStr
+        slashLocation = InStrRev(tempStr, "\")
+        tempStr = VB.Left(tempStr, slashLocation)
+        getFilePathFromFullPath = tempStr
+    End Function
+End Module
