@@ -1,4 +1,4 @@
-Module variables
+Partial Module variables
 
     
 #Region " All Variables "
@@ -26,8 +26,6 @@ Module variables
     Public JNotesFileInfo As FileInfoClassType
     Public LispFileInfo As FileInfoClassType
 
-    'Help texts for the DCL commands
-    Public DCLCommandTips() As DCLCommandTipType
 
     ''' <summary>
     ''' Created once when the module loads and shared by every caller.
@@ -77,11 +75,6 @@ Module variables
 #End Region
 #Region " All Objects "
 
-    'namespace for displaying info on the form
-    Public DisplayInfoClass As New ScreenInfoClass
-
-    'error reporting
-    Public ErrorClass As New ErrorHandlerClass
 
 #End Region
 #Region " All Arrays "

@@ -104,7 +104,7 @@ Partial Friend Class form_main
         tab_left.Left = (VB6.TwipsToPixelsX(row_height))
         tab_left.Top = tb_main.Top + tb_main.Height
         tab_left.Height = ClientSize.Height - tab_left.Top
-        tab_left.Width = (VB6.TwipsToPixelsX(an_x))
+        tab_left.Width = an_x
 
         tvDCLLarge.Left = 0
         tvDCLLarge.Top = 0

@@ -31,11 +31,6 @@ Partial Friend Class form_splash
 	Const Const_Ini1Name As String = "vdcl2.ini"
 	Const Const_Ini2Name As String = "2lcdv.ini"
 	Const Const_RegName As String = "VisualDCL2"
-	''' <summary>
-	''' The A aliases are the ANSI entry points, so strings are marshalled as ANSI.
-	''' </summary>
-	Private Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal sSectionName As String, ByVal sKeyName As String, ByVal sString As String, ByVal sFileName As String) As Integer
-	Private Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal sSectionName As String, ByVal sKeyName As String, ByVal sDefault As String, ByVal sReturnedString As String, ByVal lSize As Integer, ByVal sFileName As String) As Integer
 	
 	' End Code for Registration
 	

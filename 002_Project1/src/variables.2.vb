@@ -1,13 +1,10 @@
-Module variables
+Partial Module variables
     ' Public Variables Declarations
     Structure FileNameInfo
         Dim FileNameStr As String 'Filenamestr of the current Visual DCL file product
         Dim PathStr As String 'Path string for the current Visual DCL file product
         Dim FileAndPathStr As String
     End Structure
-    Public LispFileInfo As FileNameInfo
-    Public JNotesFileInfo As FileNameInfo
-    Public DCLFileInfo As FileNameInfo
 
     Public ErrorClass As cls_error = New cls_error 'Class variable for the error handling class object
     Public ParanStateClass As cls_paran_info = New cls_paran_info
