@@ -138,7 +138,7 @@ Partial Friend Class form_main
             DialogName = ProjNameOnly
 
             'Extract the path from the projectnameAndPath
-            indexSize = InStrRev(ProjNameandPath, "\" & ProjNameOnly) + 1
+            indexSize = InStrRev(ProjNameandPath, ProjNameOnly)
             indexSize = indexSize - 1
             PathName = VB.Left(ProjNameandPath, indexSize)
 

@@ -50,6 +50,10 @@ Partial Friend Class form_main
         ToolBar.Left = (VB6.TwipsToPixelsX(VB6.PixelsToTwipsX(tab_right.Left) - VB6.PixelsToTwipsX(ToolBar.Width)))
         ToolBar.Top = tab_right.Top + 60
 
+        ' initializeFlag is True while the grid is sized and the names are written into column 0,
+        ' so moving the current cell here stores nothing into the current tile. It is cleared
+        ' after the names loop, so an exception in either Try still leaves it False.
+        initializeFlag = True
         'Init fgData sizes and column lengths
         Try
             ' Row 0 is left free and attribute names fill rows 1 to UBound + 1, plus one spare
@@ -152,9 +156,6 @@ Partial Friend Class form_main
         ' Stretches display_info from its current left edge to the form's outer width.
         display_info.Width = Me.Width - display_info.Left
 
-        ' initializeFlag is True only while the names are written into column 0. It is cleared
-        ' after the Try, so an exception in the loop still leaves it False.
-        initializeFlag = True
         Try
             Dim jj As Short
             ' Names go into rows 1 to UBound + 1, matching the row count set above. If

@@ -35,10 +35,11 @@ Partial Friend Class form_main
             columnCounter = columnCounter + 1
         Loop While columnCounter <= 31
         If rowCounter > 0 Then
-            ' A False flag at index r - 1 of the tile's column marks the attribute not applicable.
+            ' Row 1, the name, applies to every tile. From row 2 on, a False flag at index r - 1 of the
+            ' tile's column marks the attribute not applicable.
             ' The cell is covered, the editors are emptied, focus goes back to the grid, and no
             ' editor opens.
-            If DCLComponents(componentCounter, rowCounter - 1) = False Then
+            If rowCounter > 1 AndAlso DCLComponents(componentCounter, rowCounter - 1) = False Then
                 textInput.Text = ""
                 textDropDown.Items.Clear()
                 ' CellTop, CellLeft, CellWidth and CellHeight are in twips, while the form places
@@ -54,9 +55,9 @@ Partial Friend Class form_main
                 fgData.Focus()
                 Return
             Else
-                ' FromOle maps a value with the high bit set to a system colour. This undoes the
-                ' tint set for not-applicable rows.
-                displayTip.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000018)
+                ' The tooltip background system colour (OLE &H80000018). This undoes the tint set for
+                ' not-applicable rows.
+                displayTip.BackColor = System.Drawing.SystemColors.Info
                 displayTip.Text = "example: " & AttributeTipsArray(rowCounter - 1).Example & "  (default: " & AttributeTipsArray(rowCounter - 1).DefaultStr & ")" & vbNewLine & AttributeTipsArray(rowCounter - 1).Tip
             End If
         End If
@@ -212,7 +213,7 @@ Partial Friend Class form_main
             Exit Sub
         End Try
         If dropDownFlag = False Then
-            If fgData.Row > 1 Then fgData.Text = textInput.Text
+            If fgData.Row > 0 Then fgData.Text = textInput.Text
         ElseIf dropDownFlag = True Then
             fgData.Text = textDropDown.Text
         End If
@@ -329,9 +330,9 @@ Partial Friend Class form_main
                 Case 32
                     DCLObjectArray(DCLObjectCurrent).small_increment = fgData.Text
                 Case 33
-                    DCLObjectArray(DCLObjectCurrent).tab_truncate = fgData.Text
-                Case 34
                     DCLObjectArray(DCLObjectCurrent).tabs = fgData.Text
+                Case 34
+                    DCLObjectArray(DCLObjectCurrent).tab_truncate = fgData.Text
                 Case 35
                     DCLObjectArray(DCLObjectCurrent).value = fgData.Text
                 Case 36

@@ -16,7 +16,7 @@ Module string_functions
         End If
 
         tempStr = inFilePathAndNameStr
-        slashLocation = InStrRev(tempStr, "\")
+        slashLocation = Math.Max(InStrRev(tempStr, "\"), InStrRev(tempStr, "/"))
         totLen = VB.Len(tempStr)
         tempStr = VB.Right(tempStr, totLen - slashLocation)
         getFileNameFromFullPath = tempStr
@@ -35,7 +35,7 @@ Module string_functions
         End If
 
         tempStr = inFilePathAndNameStr
-        slashLocation = InStrRev(tempStr, "\")
+        slashLocation = Math.Max(InStrRev(tempStr, "\"), InStrRev(tempStr, "/"))
         tempStr = VB.Left(tempStr, slashLocation)
         getFilePathFromFullPath = tempStr
     End Function

@@ -113,10 +113,10 @@ Module subs
         form_main.DefInstance.fgData.Text = inDCLObjectFill.small_increment
 				
         form_main.DefInstance.fgData.Row = 33
-        form_main.DefInstance.fgData.Text = inDCLObjectFill.tab_truncate
+        form_main.DefInstance.fgData.Text = inDCLObjectFill.tabs
 				
         form_main.DefInstance.fgData.Row = 34
-        form_main.DefInstance.fgData.Text = inDCLObjectFill.tabs
+        form_main.DefInstance.fgData.Text = inDCLObjectFill.tab_truncate
 				
         form_main.DefInstance.fgData.Row = 35
         form_main.DefInstance.fgData.Text = inDCLObjectFill.value
