@@ -499,9 +499,13 @@ Module add
 				
 				'is the parent node the last sibling node...
 				If movedTileSiblingNode.Key = parentNode.Key Then
-					' DeletedIndex marks where the old parent's subtree ends. It is the last row
-					' when the parent has no next sibling, and otherwise the row of that sibling.
-					DeletedIndex = DCLObjectQty
+					' DeletedIndex is one past the old parent's subtree. With no next sibling of the
+					' parent, that is the first later row shallower than the tile, or one past the
+					' last row.
+					DeletedIndex = DCLObjectQty + 1
+					For count = DCLObjectQty To newObjectIndex Step -1
+						If DCLObjectArray(count).Index < OldIndex Then DeletedIndex = count
+					Next count
 				Else
 					'find the next sibling for "anotherNodeKey"
 					movedTileSiblingNode = parentNode.Next
@@ -531,10 +535,10 @@ Module add
 				holdIndex = newObjectIndex
 				
 				'move the following rows up, leaving room behind them for the second array (ChildRowHold)
-				For count = currObjectIndex To (currObjectIndex + (DeletedIndex - newObjectIndex))
+				For count = currObjectIndex To (currObjectIndex + (DeletedIndex - newObjectIndex) - 1)
 					' The rows after the subtree, up to DeletedIndex, move up to fill its place.
 					' E.g. a tile at 5 with one child (rows 5..6), its next sibling at 7 and the
-					' parent's next sibling at 10: rows 7..10 move to 5..8.
+					' parent's next sibling at 10: rows 7..9 move to 5..7.
 					DCLObjectArray(count) = DCLObjectArray(holdIndex)
 					holdIndex = holdIndex + 1
 				Next count
@@ -543,8 +547,8 @@ Module add
 				'transfer the all elements of ChildRowHold into objectArray starting with currobjectIndex + (DeletedIndex - newObjectIndex)
 				holdIndex = 1
 				' The held rows are written from currObjectIndex + (DeletedIndex -
-				' newObjectIndex), replacing the last row copied above. In the example they fill
-				' 8..9, and row 10, the parent's next sibling, stays where it was.
+				' newObjectIndex), right after the rows moved up. In the example they fill 8..9,
+				' and row 10, the parent's next sibling, stays where it was.
 				For count = (currObjectIndex + (DeletedIndex - newObjectIndex)) To ((currObjectIndex + (DeletedIndex - newObjectIndex)) + (newObjectIndex - currObjectIndex) - 1)
 					DCLObjectArray(count) = ChildRowHold(holdIndex)
 					holdIndex = holdIndex + 1

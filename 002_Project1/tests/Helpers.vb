@@ -11,6 +11,10 @@ Friend Module Ui
     Private worker As Thread
 
     Public Sub Run(ByVal body As Action)
+        If Thread.CurrentThread Is worker Then
+            body()
+            Return
+        End If
         If worker Is Nothing Then
             worker = New Thread(Sub()
                                     For Each item As Action In work.GetConsumingEnumerable()

@@ -22,7 +22,8 @@ End Module
 Friend Module MainWindow
     Private opened As form_main
 
-    Public Function Open() As form_main
+    Public Function Open(Optional ByVal fresh As Boolean = False) As form_main
+        If fresh AndAlso opened IsNot Nothing Then Ui.Run(Sub() opened.Close())
         If opened Is Nothing OrElse opened.IsDisposed Then
             Ui.Run(Sub()
                        Stores.FirstRun()
@@ -44,7 +45,7 @@ End Module
 Public Class MainWindowTests
     <Fact>
     Public Sub TryOpensTheMainWindowWithItsGridTipsAndCommandLists()
-        Dim main As form_main = MainWindow.Open()
+        Dim main As form_main = MainWindow.Open(fresh:=True)
         Ui.Run(Sub()
                    Assert.True(main.Visible)
                    Assert.StartsWith("Ready to Start a New VisualDCL File.", main.display_info.Text)
