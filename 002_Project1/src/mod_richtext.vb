@@ -91,8 +91,9 @@ Module mod_richtext
         'when it is false the first matched set is colored red, when it is true
         'the first matched set is reset to black.
 
-        'If there are fewer opening paranthesis than startParanIndex, this
-        'function returns -1.  Otherwise it returns zero.
+        'startParanIndex 0 is the first opening paranthesis.  If there are no
+        'more opening paranthesis than startParanIndex, this function returns -1.
+        'Otherwise it returns zero.
 
         Dim testString As String
         Dim curChar As String
@@ -128,12 +129,12 @@ Module mod_richtext
         End If
 
 
-        'skip ahead to the opening paranthesis given by startParanIndex
-        i = 1
+        'skip ahead to the opening paranthesis given by startParanIndex, 0 being the first
+        i = 0
         ' Find takes and returns zero-based positions while Mid is one-based. Setting i to the
         ' found index plus 1 makes it both the next search start and this bracket's Mid position:
         ' for "a(b)" Find returns 1, and at i = 2 Mid gives "(".
-        For counter As Integer = 1 To multReturn
+        For counter As Integer = 0 To multReturn
             'Find the next paranthesis
             i = inRichTextBox.Find(leftParan, i, 0)
             If i < 0 Then
