@@ -7,12 +7,11 @@ Namespace AxSHDocVw
     Public Class AxWebBrowser
         Inherits OcxStandIn
 
-        Private ReadOnly page As New TextBox
+        Private ReadOnly page As New RichTextBox
 
         Public Sub New()
-            page.Multiline = True
             page.ReadOnly = True
-            page.ScrollBars = ScrollBars.Vertical
+            page.BorderStyle = BorderStyle.None
             page.BackColor = SystemColors.Window
             page.Dock = DockStyle.Fill
             Controls.Add(page)

@@ -477,8 +477,15 @@ Partial Friend Class form_main
         myformat.FormatRTB(rtb_todo, cls_format_rtb.FormatOptions.FormatUnder)
     End Sub
 
+    ''' <summary>
+    ''' Starts an empty notes document with no file, so its next Save asks for a file name.
+    ''' </summary>
     Private Sub newJNotes()
-
+        rtb_todo.Clear()
+        JNotesFileInfo.FileNameStr = ""
+        JNotesFileInfo.FileAndPathStr = ""
+        JNotesFileInfo.PathStr = ""
+        DisplayInfoClass.SetJNotesFileInfo(JNotesFileInfo.FileNameStr)
     End Sub
 
     Private Sub cmnuFGDataDelete_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmnuFGDataDelete.Click
