@@ -1,8 +1,8 @@
 Imports VB = Microsoft.VisualBasic
 Module string_functions
     ''' <summary>
-    ''' "C:\dir\a.dcl" has its last backslash at 7 of 12, so Right 5 gives "a.dcl". With no
-    ''' backslash the whole string is returned.
+    ''' "C:\dir\a.dcl" has its last backslash at 7 of 12, so Right 5 gives "a.dcl". A slash counts
+    ''' the same, as in "/dir/a.dcl". With neither the whole string is returned.
     ''' </summary>
     Function getFileNameFromFullPath(ByVal inFilePathAndNameStr As String) As String
 
@@ -22,7 +22,7 @@ Module string_functions
         getFileNameFromFullPath = tempStr
     End Function
     ''' <summary>
-    ''' The result keeps the trailing backslash, e.g. "C:\dir\". With no backslash it is "".
+    ''' The result keeps the trailing backslash or slash, e.g. "C:\dir\". With neither it is "".
     ''' </summary>
     Function getFilePathFromFullPath(ByVal inFilePathAndNameStr As String) As String
 
