@@ -97,6 +97,7 @@ Public Class AttributeTests
                    Enter(19)
                    Assert.False(main.displayNA.Visible)
                    Assert.StartsWith("example: true", main.displayTip.Text)
+                   Assert.Equal(Drawing.SystemColors.Info, main.displayTip.BackColor)
                End Sub)
     End Sub
 

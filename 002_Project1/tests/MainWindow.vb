@@ -49,6 +49,7 @@ Public Class MainWindowTests
         Ui.Run(Sub()
                    Assert.True(main.Visible)
                    Assert.StartsWith("Ready to Start a New VisualDCL File.", main.display_info.Text)
+                   Assert.InRange(main.ToolBar.Left - main.tab_left.Right, 0, CInt(Compatibility.VB6.Support.TwipsToPixelsX(1700)))
                    main.fgData.Col = 0
                    main.fgData.Row = 36
                    Assert.Equal("width", main.fgData.Text)
