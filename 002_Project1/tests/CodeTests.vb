@@ -163,6 +163,18 @@ Public Class CodeTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub PrintFromTheMenuShowsThePrintDialogAndReportsTheJob()
+        Ui.Run(Sub()
+                   Dim main As form_main = Tiles.Main()
+                   main.rtb_lispcode.Text = "(princ)"
+                   Answering(Sub() main.mnuLispPrint.PerformClick(), DialogDriver.Press("Cancel"))
+                   Assert.DoesNotContain("print job", main.display_info.Text)
+                   Answering(Sub() main.mnuLispPrint.PerformClick(), DialogDriver.Press("OK"))
+                   Assert.EndsWith("Your print job has been sent.", main.display_info.Text)
+               End Sub)
+    End Sub
+
     ''' <summary>Sends the pages nowhere, counting them.</summary>
     Private Class CountingController
         Inherits PrintController
