@@ -77,7 +77,7 @@ Namespace AxMSFlexGridLib
             End Set
         End Property
 
-        Public Property Cols() As Integer
+        Private Property Cols() As Integer
             Get
                 Return colWidths.Count
             End Get

@@ -19,7 +19,9 @@ Public Class AttributeTests
                    Enter(24)
                    Assert.True(main.textInput.Visible)
                    main.textInput.Text = "OK"
-                   Enter(36)
+                   Enter(35)
+                   PressEnter(main.textInput)
+                   Assert.Equal(36, main.fgData.Row)
                    main.textInput.Text = """12"""
                    Enter(1)
                    Assert.Equal("button3", main.textInput.Text)
@@ -94,6 +96,8 @@ Public Class AttributeTests
                    Assert.True(main.displayNA.Visible)
                    Assert.False(main.textInput.Visible OrElse main.textDropDown.Visible)
                    Assert.StartsWith("NOT APPLICABLE to this tile" & vbNewLine & "Direction of a slider", main.displayTip.Text)
+                   PressEnter(main.fgData)
+                   Assert.Equal(26, main.fgData.Row)
                    Enter(19)
                    Assert.False(main.displayNA.Visible)
                    Assert.StartsWith("example: true", main.displayTip.Text)
