@@ -153,6 +153,9 @@ Public Class CodeTests
                    main.rtb_lispcode.Text = "(princ 1)"
                    Assert.Empty(Answering(Sub() main.mnuLispSaveLisp.PerformClick()))
                    Assert.Equal("(princ 1)", File.ReadAllText(lisp).TrimEnd())
+                   main.rtb_lispcode.Text = ""
+                   Answering(Sub() main.mnuLispOpenLisp.PerformClick(), DialogDriver.ChooseFile(lisp))
+                   Assert.Equal("(princ 1)", main.rtb_lispcode.Text.TrimEnd())
 
                    Dim dcl As String = Path.Combine(folder, "form.dcl")
                    File.WriteAllText(dcl, "form : dialog { ok_only; }")
