@@ -2,9 +2,6 @@ Imports VDCLV2REG
 
 ''' <summary>The trial and registration check that runs when the registration screen loads.</summary>
 Public Class StartTests
-    Private Shared ReadOnly Ini1 As String = Stores.Ini1
-    Private Shared ReadOnly Ini2 As String = Stores.Ini2
-
     Public Sub New()
         Stores.FirstRun()
     End Sub
@@ -12,7 +9,7 @@ Public Class StartTests
     ''' <summary>Writes the same install date into the three stores, as an earlier run did.</summary>
     Private Shared Sub Installed(ByVal daysAgo As Integer)
         Dim stamp As String = Compatibility.VB6.Support.Format(Now.AddDays(-daysAgo))
-        For Each ini As String In {Ini1, Ini2}
+        For Each ini As String In {Stores.Ini1, Stores.Ini2}
             WritePrivateProfileString("date", "install", stamp, ini)
             WritePrivateProfileString("date", "lastuse", stamp, ini)
         Next
@@ -49,8 +46,8 @@ Public Class StartTests
         Assert.Empty(captions)
         Dim stored As String = GetSetting("VisualDCL2", "settings", "install", "none")
         Assert.NotEqual("none", stored)
-        Assert.Contains("install=" & stored, File.ReadAllText(Ini1))
-        Assert.Contains("install=" & stored, File.ReadAllText(Ini2))
+        Assert.Contains("install=" & stored, File.ReadAllText(Stores.Ini1))
+        Assert.Contains("install=" & stored, File.ReadAllText(Stores.Ini2))
         Ui.Run(Sub() splash.Close())
     End Sub
 
@@ -79,7 +76,7 @@ Public Class StartTests
     <Fact>
     Public Sub StoresThatDisagreeEndTheTrial()
         Installed(1)
-        WritePrivateProfileString("date", "install", Compatibility.VB6.Support.Format(Now), Ini2)
+        WritePrivateProfileString("date", "install", Compatibility.VB6.Support.Format(Now), Stores.Ini2)
         Dim captions As List(Of String) = Nothing
         Dim splash As form_splash = StartScreen(captions)
         Assert.Equal({"Trial Version Expired"}, captions)
@@ -94,7 +91,7 @@ Public Class StartTests
         Assert.Equal({"Serial Number Invalid"}, captions)
         Assert.False(splash.btnTry.Enabled)
         Assert.Equal("notexist", GetSetting("VisualDCL2", "register", "serial", "notexist"))
-        Assert.DoesNotContain("serial", File.ReadAllText(Ini1))
+        Assert.DoesNotContain("serial", File.ReadAllText(Stores.Ini1))
         Ui.Run(Sub() splash.Close())
     End Sub
 
@@ -104,8 +101,8 @@ Public Class StartTests
         Dim splash As form_splash = StartScreen(captions, " 431531462207 ")
         Assert.Empty(captions)
         Assert.Equal("Start", splash.btnTry.Text)
-        Assert.Contains("serial=431531462207", File.ReadAllText(Ini1))
-        Assert.Contains("serial=431531462207", File.ReadAllText(Ini2))
+        Assert.Contains("serial=431531462207", File.ReadAllText(Stores.Ini1))
+        Assert.Contains("serial=431531462207", File.ReadAllText(Stores.Ini2))
         Assert.Equal("431531462207", GetSetting("VisualDCL2", "register", "serial"))
         Ui.Run(Sub() splash.Close())
         splash = StartScreen(captions)
