@@ -131,7 +131,9 @@ Namespace MSComctlLib
             End Get
         End Property
 
+        ''' <summary>Removes every node; the tree is left with no selection.</summary>
         Public Sub Clear()
+            tree.SelectedNode = Nothing
             tree.Nodes.Clear()
             byKey.Clear()
         End Sub

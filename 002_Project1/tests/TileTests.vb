@@ -143,4 +143,18 @@ Public Class TileTests
                    Assert.Equal({"Can Not Move"}, Answering(Sub() Main().mnuEditMoveLeft.PerformClick()))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AMovedOrDeletedTileLeavesNoSelectionSoAgainAsksForATile()
+        Ui.Run(Sub()
+                   FourTiles()
+                   Pick("toggle6")
+                   Main().mnuEditMoveUp.PerformClick()
+                   Assert.Equal({"Tile Selection Required"}, Answering(Sub() Main().mnuEditMoveUp.PerformClick()))
+                   Pick("text3")
+                   Main().mnuEditDelete.PerformClick()
+                   Assert.Equal({"Tile Selection Required"}, Answering(Sub() Main().mnuEditDelete.PerformClick()))
+                   Assert.Equal("codeline1 dialog2(toggle6 row4(button5))", Shown(Tree().Nodes))
+               End Sub)
+    End Sub
 End Class
