@@ -527,6 +527,7 @@ Partial Friend Class form_main
             DCLFileInfo.FileAndPathStr = fileSaver.FileName
             DCLFileInfo.FileNameStr = getFileNameFromFullPath(fileSaver.FileName)
             DCLFileInfo.PathStr = getFilePathFromFullPath(fileSaver.FileName)
+            DisplayInfoClass.SetDCLFileInfo(DCLFileInfo.FileNameStr)
             ' The path is stored before SaveDCLFile is called, so SaveDCLFile finds a non-empty
             ' path and writes to it without opening a second dialog.
             SaveDCLFile()

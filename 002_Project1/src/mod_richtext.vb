@@ -134,7 +134,8 @@ Module mod_richtext
         ' Find takes and returns zero-based positions while Mid is one-based. Setting i to the
         ' found index plus 1 makes it both the next search start and this bracket's Mid position:
         ' for "a(b)" Find returns 1, and at i = 2 Mid gives "(".
-        For counter As Integer = 0 To multReturn
+        ' An index below 0 counts as the first opening paranthesis.
+        For counter As Integer = 0 To System.Math.Max(multReturn, 0)
             'Find the next paranthesis
             i = inRichTextBox.Find(leftParan, i, 0)
             If i < 0 Then

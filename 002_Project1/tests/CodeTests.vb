@@ -226,4 +226,30 @@ Public Class CodeTests
                    End Using
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub BackFromTheFirstPairKeepsTheFirstPairMarked()
+        Ui.Run(Sub()
+                   Dim main As form_main = Tiles.Main()
+                   main.rtb_code.Text = "x { y { } }"
+                   main.mnuBuildBraceChkStart.PerformClick()
+                   ClickToolbar(main.tb_dclcode, "braceback")
+                   Assert.Equal(10, main.rtb_code.SelectionStart)
+                   main.rtb_code.Select(2, 1)
+                   Assert.Equal(Drawing.Color.Red, main.rtb_code.SelectionColor)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveDclAsNamesTheNewFileOnTheStatusLine()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(folder)
+        Ui.Run(Sub()
+                   Dim main As form_main = Tiles.Main()
+                   main.rtb_code.Text = "copy : dialog { ok_only; }"
+                   Answering(Sub() main.mnuBuildSaveAsDCL.PerformClick(), DialogDriver.ChooseFile(Path.Combine(folder, "copy.dcl")))
+                   Assert.Equal(main.rtb_code.Text, File.ReadAllText(Path.Combine(folder, "copy.dcl")).TrimEnd())
+                   Assert.Contains("DCL file: copy.dcl", main.display_info.Text)
+               End Sub)
+    End Sub
 End Class
