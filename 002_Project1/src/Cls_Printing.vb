@@ -149,6 +149,13 @@ Public Class cls_printing
             TotalNumberLines = StrPosition
         End If
 
+        ' Mono's print Graphics takes one page unit as a point (1/72 inch), while the margins and
+        ' the font height are in hundredths of an inch, so there each page is scaled to match. It
+        ' keeps one Graphics for all pages, so the scale is set anew rather than added to.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            e.Graphics.ResetTransform()
+            e.Graphics.ScaleTransform(72 / 100, 72 / 100)
+        End If
         CurrentYPosition = TopMargin
 
         '***** add the text to the page *****
