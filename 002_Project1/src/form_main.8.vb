@@ -34,7 +34,10 @@ Partial Friend Class form_main
             End If
             columnCounter = columnCounter + 1
         Loop While columnCounter <= 31
-        If rowCounter > 0 Then
+        If rowCounter > UBound(AttributeTipsArray) + 1 Then
+            ' The spare row under the last attribute shows no tip, and no editor opens for it below.
+            displayTip.Text = ""
+        ElseIf rowCounter > 0 Then
             ' Row 1, the name, applies to every tile. From row 2 on, a False flag at index r - 1 of the
             ' tile's column marks the attribute not applicable.
             ' The cell is covered, the editors are emptied, focus goes back to the grid, and no

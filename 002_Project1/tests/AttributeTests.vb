@@ -136,4 +136,26 @@ Public Class AttributeTests
                    Assert.Equal("button4  (button)", large.Nodes.Find("button4", True).Single().Text)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TheSpareRowUnderTheLastAttributeOpensNoEditorAndShowsNoTip()
+        Ui.Run(Sub()
+                   NewFile()
+                   Insert("dialog2", "button")
+                   ShowAttributes("button3")
+                   Dim main As form_main = Tiles.Main()
+                   Enter(3)
+                   main.textDropDown.SelectedIndex = 1
+                   Enter(36)
+                   main.textInput.Text = "20"
+                   PressEnter(main.textInput)
+                   Assert.Equal(37, main.fgData.Row)
+                   Assert.False(main.textInput.Visible OrElse main.textDropDown.Visible OrElse main.displayNA.Visible)
+                   Assert.Equal("", main.displayTip.Text)
+                   Enter(24)
+                   Assert.True(main.textInput.Visible)
+                   Assert.Equal("left", DCLObjectArray(DCLObjectCurrent).alignment)
+                   Assert.Equal("20", DCLObjectArray(DCLObjectCurrent).width)
+               End Sub)
+    End Sub
 End Class
