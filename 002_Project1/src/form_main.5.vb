@@ -400,17 +400,24 @@ Partial Friend Class form_main
         DCLFileInfo.FileAndPathStr = PathName & DCLFileInfo.FileNameStr  ' include path
         DCLFileInfo.PathStr = PathName ' for now same directory as vdcl file
         DisplayInfoClass.SetVDCLFileInfo(strFileName) ' fill in info for loading from evisualDCL path
+        DisplayInfoClass.SetDCLFileInfo(DCLFileInfo.FileNameStr)
         form_main.DefInstance.tvTiles.Nodes.Clear()
 
         '================================================
 
         ' now put the dcl array in the visualDCL treeview
 
+        VBComponentNum = 0
         For lngRecord = 1 To DCLObjectQty
 
             blnOK = InsertObjectTV(DCLObjectArray(lngRecord))
+            ' Each key is its type followed by its number; new tiles are numbered on from the
+            ' highest number loaded.
+            VBComponentNum = System.Math.Max(VBComponentNum, Val(Mid(DCLObjectArray(lngRecord).KeyName, Len(DCLObjectArray(lngRecord).ComponentType) + 1)))
 
         Next  ' for lngrecord loop
+
+        tvDisplayLarge.tvDisplayLargeSub()
 
     End Sub
     ''' <summary>

@@ -57,6 +57,7 @@ Partial Friend Class form_main
                 ErrorClass.ErrNumber = Err.Number
                 ErrorClass.ErrSource = Err.Source
                 ErrorClass.ThrowError()
+                Exit Sub
             End Try
 
             ' Each object is written as a fixed block of 42 lines: the loop counter, six identity
@@ -168,6 +169,7 @@ Partial Friend Class form_main
                 ErrorClass.ErrNumber = Err.Number
                 ErrorClass.ErrSource = Err.Source
                 ErrorClass.ThrowError()
+                Exit Sub
             End Try
 
 

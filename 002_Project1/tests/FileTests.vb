@@ -56,4 +56,39 @@ Public Class FileTests
                    Assert.Equal("codeline1 dialog2", Shown(Tree().Nodes))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AfterOpenNewTilesAreNumberedOnAndTheLargeTreeAndStatusLineShowTheFile()
+        Dim file As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName(), "Opened.vdcl")
+        Directory.CreateDirectory(Path.GetDirectoryName(file))
+        Ui.Run(Sub()
+                   NewFile()
+                   Insert("dialog2", "row")
+                   Insert("dialog2", "row")
+                   Answering(Sub() Main().mnuFileSave.PerformClick(), DialogDriver.ChooseFile(file))
+                   NewFile()
+                   ProjName = ""
+                   Answering(Sub() Main().mnuFileOpen.PerformClick(), DialogDriver.ChooseFile(file))
+                   Assert.Empty(Answering(Sub() Insert("dialog2", "row")))
+                   Assert.Equal("codeline1 dialog2(row3 row4 row5)", Shown(Tree().Nodes))
+                   Dim large As TreeView = DirectCast(Main().tvDCLLarge.Controls(0), TreeView)
+                   Assert.Equal(1, large.Nodes.Find("row4", True).Length)
+                   Assert.Contains("DCL file: Opened.dcl", Main().display_info.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ASaveWhoseFileCannotBeOpenedStopsAfterTheErrorForm()
+        Dim file As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName(), "x.vdcl")
+        Ui.Run(Sub()
+                   NewFile()
+                   Insert("dialog2", "row")
+                   NewFlag = True
+                   Answering(Sub() Main().mnuFileSave.PerformClick(), DialogDriver.ChooseFile(file))
+                   Dim shown As form_error = Application.OpenForms.OfType(Of form_error)().Last()
+                   Assert.Contains("(form_main:FileSave)", shown.display_errormsg.Text)
+                   shown.Close()
+                   Assert.Equal({"Save As"}, Answering(Sub() Main().mnuFileSave.PerformClick(), DialogDriver.Press("Cancel")))
+               End Sub)
+    End Sub
 End Class
