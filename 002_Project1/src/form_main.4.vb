@@ -1300,7 +1300,7 @@ Partial Class form_main
         Me.ToolBar.Location = New System.Drawing.Point(388, 272)
         Me.ToolBar.Name = "ToolBar"
         Me.ToolBar.ShowToolTips = True
-        Me.ToolBar.Size = New System.Drawing.Size(64, 483)
+        Me.ToolBar.Size = New System.Drawing.Size(64, 515)
         Me.ToolBar.TabIndex = 21
         '
         'tb_tile_insertcode
