@@ -202,6 +202,12 @@ Module add
 			End If
 		Next counter
 		
+		' As in addTile, only a container tile takes the pasted tile as its child.
+		If Not chkTileSupportsChildren(DCLObjectArray(objectIndex)) Then
+			MsgBox("The selected tile type does not support children.", MsgBoxStyle.OKOnly, "No Children Allowed")
+			Exit Sub
+		End If
+		
 		'position of new object = parents position + 1
 		newPositionOrderNumber = DCLObjectArray(objectIndex).Index + 1
 		'find the LAST child of this selected node:

@@ -77,6 +77,9 @@ Public Class TileTests
                    Assert.Equal("""OK""", DCLObjectArray(4).label)
                    Assert.Equal("""accept""", DCLObjectArray(4).key)
                    Assert.Equal("button5", DCLObjectArray(4).Name)
+                   Pick("button4")
+                   Assert.Equal({"No Children Allowed"}, Answering(Sub() Main().mnuEditPaste.PerformClick()))
+                   Assert.Equal("codeline1:1:**none** dialog2:1:**none** row3:2:dialog2 button5:3:row3 button4:2:dialog2", Layout())
                End Sub)
     End Sub
 
