@@ -245,17 +245,17 @@ Partial Friend Class form_main
                     Dim tempPos As Integer = qPos 'position of current quote character
                     Dim lPos As Int16 'position of Last Character
                     Dim strWork As String = fgData.Text
-                    ' Each pass drops the quote if it is the last character; otherwise the string
-                    ' is cut to what follows that quote. Example: "abc" (5 chars) has a quote at
-                    ' 1, leaving abc" (4 chars); its quote at 4 is last and goes, leaving abc.
+                    ' Each pass drops the first quote left, and only that character. Example: "abc"
+                    ' (5 chars) has a quote at 1, leaving abc" (4 chars); its quote at 4 is last and
+                    ' goes, leaving abc. In ab"c only the quote goes, leaving abc.
                     Do While tempPos <> 0
                         lPos = Len(strWork)
                         If tempPos = lPos Then
                             'quote is at end of string, delete it
                             strWork = Strings.Left(strWork, lPos - 1) 'take string leaving off last character
                         Else
-                            'quote is not at end of string, trim strWork so that it's at the start of strWork
-                            strWork = Strings.Right(strWork, lPos - tempPos)
+                            'quote is not at end of string, join the text on either side of it
+                            strWork = Strings.Left(strWork, tempPos - 1) & Strings.Right(strWork, lPos - tempPos)
                         End If
                         tempPos = InStr(strWork, Chr(34))
                     Loop

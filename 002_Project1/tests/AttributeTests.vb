@@ -38,6 +38,10 @@ Public Class AttributeTests
                    Assert.Equal("12", DCLObjectArray(DCLObjectCurrent).width)
                    Enter(24)
                    Assert.Equal("""OK""", main.textInput.Text)
+                   Enter(36)
+                   main.textInput.Text = "1""2"
+                   Enter(1)
+                   Assert.Equal("12", DCLObjectArray(DCLObjectCurrent).width)
                End Sub)
     End Sub
 
