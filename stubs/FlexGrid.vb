@@ -35,7 +35,6 @@ Namespace AxMSFlexGridLib
         Private ReadOnly bar As New VScrollBar
         Private mRow As Integer
         Private mCol As Integer
-        Private mMouseRow As Integer
         Private topRow As Integer
         Private resizingCol As Integer = -1
 
@@ -127,13 +126,6 @@ Namespace AxMSFlexGridLib
                 cells(mRow)(mCol) = If(value, "")
                 Invalidate()
             End Set
-        End Property
-
-        ''' <summary>The row under the mouse at its last move or click.</summary>
-        Public ReadOnly Property MouseRow() As Integer
-            Get
-                Return mMouseRow
-            End Get
         End Property
 
         Public ReadOnly Property CellLeft() As Integer
@@ -260,16 +252,15 @@ Namespace AxMSFlexGridLib
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
             MyBase.OnMouseDown(e)
             Focus()
-            mMouseRow = RowAt(e.Y)
+            Dim clickedRow As Integer = RowAt(e.Y)
             resizingCol = If(RowAt(e.Y) < HeadingRows, ColumnBorderAt(e.X), -1)
             If resizingCol >= 0 Then Return
             Dim clickedCol As Integer = ColAt(e.X)
-            If mMouseRow < Rows AndAlso clickedCol < Cols Then MoveTo(mMouseRow, clickedCol)
+            If clickedRow < Rows AndAlso clickedCol < Cols Then MoveTo(clickedRow, clickedCol)
         End Sub
 
         Protected Overrides Sub OnMouseMove(ByVal e As MouseEventArgs)
             MyBase.OnMouseMove(e)
-            mMouseRow = RowAt(e.Y)
             If resizingCol >= 0 AndAlso e.Button = MouseButtons.Left Then
                 Dim width As Integer = Math.Max(ResizeMargin * 2, e.X - ColumnLeft(resizingCol))
                 colWidths(resizingCol) = CInt(PixelsToTwipsX(width))

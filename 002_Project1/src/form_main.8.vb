@@ -15,8 +15,8 @@ Partial Friend Class form_main
         If fgData.Col = 0 Then
             fgData.Col = 1
         End If
-        ' Uses MouseRow, the row under the mouse, not Row; a click on header row 0 lands on row 1.
-        If fgData.MouseRow = 0 Then
+        ' A click on header row 0 lands on row 1.
+        If fgData.Row = 0 Then
             fgData.Row = 1
         End If
         Dim rowCounter As Int16
