@@ -165,8 +165,8 @@ Public Class cls_printing
             'increment the y location by the scaled height
             CurrentYPosition = CurrentYPosition + mSourceRichTextBox.Font.GetHeight(e.Graphics)
             'see if the y location is past the bottom of the page
-            'if it is, set the PrintNextPage flag
-            If CurrentYPosition > TopMargin + e.MarginBounds.Height Then
+            'if it is and lines remain, set the PrintNextPage flag
+            If CurrentYPosition > TopMargin + e.MarginBounds.Height AndAlso i < TotalNumberLines Then
                 'increments the number of pages
                 NumPagesPrinted = NumPagesPrinted + 1
                 ' The next page resumes with the line after the last one drawn here.
