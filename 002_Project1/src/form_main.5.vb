@@ -276,6 +276,10 @@ Partial Friend Class form_main
         End With
 
         ' reset DCL Object array=================
+        ' The open project's tiles are kept aside until the file is read, so a refused file
+        ' leaves them as they were.
+        Dim keptObjectArray() As attributetypes.DCLObject = DCLObjectArray
+        Dim keptObjectQty As Short = DCLObjectQty
 
         DCLObjectQty = 0
         ReDim DCLObjectArray(0)
@@ -288,86 +292,97 @@ Partial Friend Class form_main
         ' FreeFile gives a file number that is not in use.
         FileOpen(intFileHandle, strFullPathName, OpenMode.Input)
 
-        Do While Not EOF(intFileHandle)
-            ' each record starts with its record number (1, 2, ...) as a line,
-            ' followed by the component type, image name, index, key name,
-            ' name, parent name and then the attribute values
+        Try
+            Do While Not EOF(intFileHandle)
+                ' each record starts with its record number (1, 2, ...) as a line,
+                ' followed by the component type, image name, index, key name,
+                ' name, parent name and then the attribute values
 
-            DCLObjectQty = DCLObjectQty + 1
-            ReDim Preserve DCLObjectArray(DCLObjectQty)
+                DCLObjectQty = DCLObjectQty + 1
+                ReDim Preserve DCLObjectArray(DCLObjectQty)
 
-            ' first get the record number - first line of
-            ' each record - record # not object id #
-            ' ---------------------------------------------
-            strFileInputLine = LineInput(intFileHandle)
-            ' The first line must be the running record count as text, so the third record must
-            ' start with "3". On a mismatch the file is closed and loading stops; the tree is not
-            ' rebuilt.
-            If Not strFileInputLine = CStr(DCLObjectQty) Then
-                intChoice = MsgBox("There was an unknown error opening the file.  It may be corrupt.", MsgBoxStyle.OKOnly, "Error Opening File")
-                Try
-                    FileClose(intFileHandle)
-                Catch
-                    ErrorClass.ErrDescription = Err.Description
-                    ErrorClass.ErrIntSource = Me.Name & ":FileOpen_Renamed"
-                    ErrorClass.ErrNumber = Err.Number
-                    ErrorClass.ErrSource = Err.Source
-                    ErrorClass.ThrowError()
-                End Try
-                Exit Sub
-            End If
+                ' first get the record number - first line of
+                ' each record - record # not object id #
+                ' ---------------------------------------------
+                strFileInputLine = LineInput(intFileHandle)
+                ' The first line must be the running record count as text, so the third record must
+                ' start with "3". On a mismatch the open tiles are put back, the file is closed and
+                ' loading stops; the tree is not rebuilt.
+                If Not strFileInputLine = CStr(DCLObjectQty) Then
+                    intChoice = MsgBox("There was an unknown error opening the file.  It may be corrupt.", MsgBoxStyle.OKOnly, "Error Opening File")
+                    DCLObjectArray = keptObjectArray
+                    DCLObjectQty = keptObjectQty
+                    Try
+                        FileClose(intFileHandle)
+                    Catch
+                        ErrorClass.ErrDescription = Err.Description
+                        ErrorClass.ErrIntSource = Me.Name & ":FileOpen_Renamed"
+                        ErrorClass.ErrNumber = Err.Number
+                        ErrorClass.ErrSource = Err.Source
+                        ErrorClass.ThrowError()
+                    End Try
+                    Exit Sub
+                End If
 
-            ' now get the values in the each record
-            DCLObjectArray(DCLObjectQty).ComponentType = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).ImageName = LineInput(intFileHandle)
+                ' now get the values in the each record
+                DCLObjectArray(DCLObjectQty).ComponentType = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).ImageName = LineInput(intFileHandle)
 
-            ' we are using index as a short
-            strObjectIndex = LineInput(intFileHandle)
-            strObjectIndex = Trim(strObjectIndex)
-            ' CShort throws on an empty or non-numeric index, or on one outside -32768 to 32767.
-            DCLObjectArray(DCLObjectQty).Index = CShort(strObjectIndex)
+                ' we are using index as a short
+                strObjectIndex = LineInput(intFileHandle)
+                strObjectIndex = Trim(strObjectIndex)
+                ' CShort throws on an empty or non-numeric index, or on one outside -32768 to 32767.
+                DCLObjectArray(DCLObjectQty).Index = CShort(strObjectIndex)
 
-            DCLObjectArray(DCLObjectQty).KeyName = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).Name = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).ParentName = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).KeyName = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).Name = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).ParentName = LineInput(intFileHandle)
 
-            DCLObjectArray(DCLObjectQty).action = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).alignment = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).allow_accept = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).aspect_ratio = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).big_increment = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).children_alignment = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).children_fixed_height = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).children_fixed_width = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).color = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).edit_limit = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).edit_width = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).fixed_height = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).fixed_width = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).fixed_width_font = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).height = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).initial_focus = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).is_bold = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).is_cancel = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).is_default = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).is_enabled = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).is_tab_stop = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).key = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).label = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).layout = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).list = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).max_value = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).min_value = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).mnemonic = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).multiple_select = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).password_char = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).small_increment = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).tab_truncate = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).tabs = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).value = LineInput(intFileHandle)
-            DCLObjectArray(DCLObjectQty).width = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).action = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).alignment = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).allow_accept = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).aspect_ratio = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).big_increment = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).children_alignment = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).children_fixed_height = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).children_fixed_width = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).color = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).edit_limit = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).edit_width = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).fixed_height = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).fixed_width = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).fixed_width_font = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).height = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).initial_focus = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).is_bold = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).is_cancel = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).is_default = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).is_enabled = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).is_tab_stop = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).key = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).label = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).layout = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).list = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).max_value = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).min_value = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).mnemonic = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).multiple_select = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).password_char = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).small_increment = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).tab_truncate = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).tabs = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).value = LineInput(intFileHandle)
+                DCLObjectArray(DCLObjectQty).width = LineInput(intFileHandle)
 
-        Loop
+            Loop
+        Catch
+            ' A record cut short, or an index that is not a number, is refused the same way.
+            intChoice = MsgBox("There was an unknown error opening the file.  It may be corrupt.", MsgBoxStyle.OKOnly, "Error Opening File")
+            DCLObjectArray = keptObjectArray
+            DCLObjectQty = keptObjectQty
+            FileClose(intFileHandle)
+            Exit Sub
+        End Try
 
         ' close the file
         FileClose(intFileHandle)
@@ -378,8 +393,8 @@ Partial Friend Class form_main
         ProjName = strFileName
         ProjNameandPath = strFullPathName
 
-        ' find first period
-        intNumchars = InStr(ProjName, ".") ' exact position of <period>
+        ' find first period; a name without one is taken whole
+        intNumchars = InStr(ProjName & ".", ".") ' exact position of <period>
         intNumchars = intNumchars - 1      ' shift left for Left() function
         ProjNameOnly = VB.Left(ProjName, intNumchars)
 
