@@ -21,6 +21,11 @@ Public Class cls_format_rtb
 		End Try
 		
 		tempFont = inRTB.SelectionFont
+		' A selection over more than one font or size has no single font, and keeps its style.
+		If tempFont Is Nothing Then
+			FormatRTB = 0
+			Exit Function
+		End If
 		
 		Select Case inFormatOption
 			Case FormatOptions.FormatBold
