@@ -253,7 +253,7 @@ Namespace AxMSFlexGridLib
             MyBase.OnMouseDown(e)
             Focus()
             Dim clickedRow As Integer = RowAt(e.Y)
-            resizingCol = If(RowAt(e.Y) < HeadingRows, ColumnBorderAt(e.X), -1)
+            resizingCol = If(clickedRow < HeadingRows, ColumnBorderAt(e.X), -1)
             If resizingCol >= 0 Then Return
             Dim clickedCol As Integer = ColAt(e.X)
             If clickedRow < Rows AndAlso clickedCol < Cols Then MoveTo(clickedRow, clickedCol)
