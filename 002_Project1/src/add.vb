@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Imports VB = Microsoft.VisualBasic
-Imports Microsoft.StdFormat
 Imports System.Windows.Forms
 ''' <summary>
 ''' DCLObjectArray holds the tiles in slots 1 to DCLObjectQty in tree order: a parent row comes
@@ -676,13 +675,11 @@ Module add
 		Dim newParentRows() As attributetypes.DCLObject
 		Dim newChildRows() As attributetypes.DCLObject
 		Dim holdIndex As Short
-		Dim os As attributetypes.DCLObject
 		Dim movedObjectSibling As MSComctlLib.Node
 		Dim aNodeKey As String
 		Dim aNode As MSComctlLib.Node
 		
 		Dim parentKey As String
-		Dim errMsgResponse As String
 		
 		Try
 			parentKey = form_main.DefInstance.tvTiles.SelectedItem.Key
@@ -700,10 +697,9 @@ Module add
 			End If
 		Next index
 		' objIndex1 now contains the index of the object to be moved
-		os = DCLObjectArray(objIndex1)
 		
 		If movedObjectSibling.Key = parentKey Then
-			errMsgResponse = MsgBox("This tile can not move any further down.", MsgBoxStyle.OKOnly, "Can Not Move")
+			MsgBox("This tile can not move any further down.", MsgBoxStyle.OKOnly, "Can Not Move")
 			Exit Sub
 		End If
 		
@@ -801,12 +797,10 @@ Module add
 		Dim newParentRows() As attributetypes.DCLObject
 		Dim newChildRows() As attributetypes.DCLObject
 		Dim holdIndex As Short
-		Dim os As attributetypes.DCLObject
 		Dim movedObjectSibling As MSComctlLib.Node
 		Dim aNode As MSComctlLib.Node
 		
 		Dim parentKey As String
-		Dim errMsgResponse As String
 		
 		Try
 			parentKey = form_main.DefInstance.tvTiles.SelectedItem.Key
@@ -826,10 +820,9 @@ Module add
 			End If
 		Next index
 		' objIndex1 now contains the index of the object to be moved
-		os = DCLObjectArray(objIndex1)
 		' IF A: there are no siblings before the selected node
 		If movedObjectSibling.Key = parentKey Then
-			errMsgResponse = MsgBox("This tile can not move any further up.", MsgBoxStyle.OKOnly, "Can Not Move")
+			MsgBox("This tile can not move any further up.", MsgBoxStyle.OKOnly, "Can Not Move")
 			Exit Sub
 		End If
 		

@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports Microsoft.StdFormat
 Imports Microsoft.VisualBasic.Compatibility
 
 Partial Friend Class form_main
@@ -12,11 +11,7 @@ Partial Friend Class form_main
     ''' LispFileInfo and shows the name on screen.
     ''' </summary>
     Private Sub OpenLispFile()
-        Dim sFileName As String
         Dim sDir As String
-        Dim str2 As String
-        Dim strbmpLayerPic As String
-        Dim loadOK As Boolean
 
         'Set up the open dialog
         Dim TheFileOpenDialog As New System.Windows.Forms.OpenFileDialog
@@ -30,7 +25,6 @@ Partial Friend Class form_main
 
         If (TheFileOpenDialog.ShowDialog = System.Windows.Forms.DialogResult.OK) And (Len(TheFileOpenDialog.FileName) <> 0) Then
             Dim nFile As String
-            Dim sDirName As String
 
             nFile = TheFileOpenDialog.FileName
 
@@ -74,7 +68,6 @@ Partial Friend Class form_main
     ''' Same sequence as OpenLispFile, but the notes file is loaded as rich text into rtb_todo.
     ''' </summary>
     Private Sub OpenJNotesFile()
-        Dim sFileName As String
         Dim sDir As String
 
         'Set up the open dialog
@@ -128,7 +121,6 @@ Partial Friend Class form_main
     ''' acts on that full selection.
     ''' </summary>
     Private Sub clearLispFormatting()
-        Dim cursorPosition As Short
         Dim FormatClass As New cls_format_rtb
 
         rtb_lispcode.SelectAll()
@@ -138,7 +130,6 @@ Partial Friend Class form_main
     End Sub
 
     Private Sub clearDCLFormatting()
-        Dim cursorPosition As Short
         Dim FormatClass As New cls_format_rtb
 
         rtb_code.SelectAll()
@@ -210,7 +201,6 @@ Partial Friend Class form_main
     ''' Same sequence as OpenLispFile, for a DCL file loaded as plain text into rtb_code.
     ''' </summary>
     Private Sub OpenDCLFile()
-        Dim sFileName As String
         Dim sDir As String
 
         'Set up the open dialog

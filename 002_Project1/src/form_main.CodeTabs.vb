@@ -9,7 +9,6 @@ Partial Friend Class form_main
         Dim initializeWorkspaceFlag As Boolean
         Dim newElement As Short
         Dim keyname As String
-        Dim elementIndex2 As Short
         ' Only tab 0 and tab 1 are handled. Other tabs leave the toolbar and workspace as they
         ' were.
         Select Case CShort(tab_right.SelectedIndex)

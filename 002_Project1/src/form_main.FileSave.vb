@@ -3,7 +3,6 @@ Option Explicit On
 
 Imports VB = Microsoft.VisualBasic
 Imports System.IO
-Imports DCLObjects
 Imports Microsoft.Win32
 Imports System.Math
 Partial Friend Class form_main
@@ -23,10 +22,8 @@ Partial Friend Class form_main
         Dim objCnt As Long
         Dim tempStr As String
         Dim nameStr As String
-        Dim backslash As String
         Dim indexSize As Short
         Dim tempPathArr() As Integer
-        Dim tempValueArray() As Object
         If NewFlag = flagNew Then
             'File has never been saved
             'The saved project file may be named differently than the projectname

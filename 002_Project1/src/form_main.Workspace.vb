@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 Imports VB = Microsoft.VisualBasic
 Imports Microsoft.VisualBasic.Compatibility
-Imports stdole
 Imports MSComctlLib
 Imports MSFlexGridLib
 Partial Friend Class form_main
@@ -15,9 +14,9 @@ Partial Friend Class form_main
     ''' </summary>
     Sub initializeWorkSpace()
 
-        Dim an_x As Short, an_y As Short, my_y As Short
+        Dim an_x As Short
         Dim row_height As Short
-        Dim tw As Short, th As Short
+        Dim tw As Short
         ' The z-order is set before displayNA is hidden. When it is shown later, it stays behind
         ' tb_codeline if tb_codeline is visible, and in front otherwise.
         If tb_codeline.Visible = True Then
@@ -89,21 +88,18 @@ Partial Friend Class form_main
         ' TwipsPerPixelX returns a Single and is rounded into a Short here: 15 at 96 DPI, 12 at
         ' 120 DPI.
         tw = VB6.TwipsPerPixelX()
-        th = VB6.TwipsPerPixelY()
 
         'Coordinates have been saved earlier but here they are more or less recalculated.
 
 
         ' this is a multiplier to normalize the twips per pixel values
         row_height = 1200 / tw
-        my_y = 1200 / th
 
 
         ' The left pane ends 1700 twips short of ToolBar, divided by twips per pixel. For example,
         ' ToolBar.Left of 800 pixels at 15 twips per pixel gives (12000 - 1700) / 15, about 687,
         ' stored in a Short.
         an_x = (VB6.PixelsToTwipsX(ToolBar.Left) - 1700) / tw
-        an_y = VB6.PixelsToTwipsY(Me.Height) - 1000
 
         tab_left.Left = (VB6.TwipsToPixelsX(row_height))
         tab_left.Top = tb_main.Top + tb_main.Height

@@ -159,9 +159,7 @@ Module subs
         Dim lComponent As String
         lComponent = inDCLObjectTV.ComponentType
 		
-		Dim Key As Object
 		If parentNodeKey = "" Then
-			Key = ""
 			' A root add is not wrapped in Try, so a failure here goes straight to the caller.
 			lObject = form_main.DefInstance.tvTiles.Nodes.Add(, , nodeName, parentNodeName, ms)
 			' The text given to Add is replaced so the tree shows the name followed by its

@@ -45,8 +45,6 @@ Module tvDisplayLarge
 			' add to the tree view control
 			If ParentName = "" Then
 				' add to root
-				Dim parentKey As String
-				parentKey = ""
 				Dim Node1 As MSComctlLib.Node
 				' Node keys must be unique across the whole tree, not just among siblings. A root
 				' object with a duplicate KeyName makes Add fail, and this branch has no handler,
