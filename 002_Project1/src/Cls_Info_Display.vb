@@ -37,12 +37,9 @@ Public Class cls_info_display
 	End Sub
 	
 	Sub SetDCLCodeInfo(ByVal inCurrentFlag As Boolean)
-		Const bool_TRUE As Boolean = True
-		Const bool_FALSE As Boolean = False
-		
-		If inCurrentFlag = bool_FALSE Then
+		If inCurrentFlag = False Then
 			mDCLCodeInfo = ">>You may need to 'Build DCL Code' again.<<"
-		ElseIf inCurrentFlag = bool_TRUE Then 
+		ElseIf inCurrentFlag = True Then 
 			mDCLCodeInfo = "The displayed DCL code is current."
 		End If
         UpDateDisplay()
@@ -58,15 +55,12 @@ Public Class cls_info_display
 	End Sub
 	
 	Sub SetLISPCodeInfo(ByVal inMatchFlag As Boolean)
-		Const bool_TRUE As Boolean = True
-		Const bool_FALSE As Boolean = False
-		
-		If inMatchFlag = bool_FALSE Then
+		If inMatchFlag = False Then
 			' The print status is cleared, so only this warning shows on the second line. The
 			' trailing spaces keep any later print message apart from it.
 			mLISPCodeInfo = ">>Your LISP code has mismatched parenthesis.<<  "
             mPrintCodeInfo = ""
-		ElseIf inMatchFlag = bool_TRUE Then 
+		ElseIf inMatchFlag = True Then 
 			' Empty text lets the print message start the second line.
 			mLISPCodeInfo = ""
 		End If

@@ -31,8 +31,6 @@ Public Class cls_paran_info
 		Dim forwardCount As Integer
 		Dim backCount As Integer
 		
-		Dim dispText As String
-		
 		Dim tempStr As String
 		
 		tempStr = Trim(inTextStr)
@@ -60,21 +58,18 @@ Public Class cls_paran_info
 		
 		If mParanState = 0 Then
 			' Balanced text shows gray. Either kind of imbalance shows BurlyWood.
-			dispText = "( = )"
-			inDisplayBox.Text = dispText
+			inDisplayBox.Text = "( = )"
 			inDisplayBox.BackColor = System.Drawing.Color.LightGray
 			
 			UpdateParanState = mParanState
 		ElseIf mParanState > 0 Then 
-			dispText = "( +" & mParanState.ToString
-			inDisplayBox.Text = dispText
+			inDisplayBox.Text = "( +" & mParanState.ToString
 			inDisplayBox.BackColor = System.Drawing.Color.BurlyWood
 			
 			UpdateParanState = mParanState
 		Else
 			' A negative state shows as extra closes, so -2 displays ") +2".
-			dispText = ") +" & (-mParanState).ToString
-			inDisplayBox.Text = dispText
+			inDisplayBox.Text = ") +" & (-mParanState).ToString
 			inDisplayBox.BackColor = System.Drawing.Color.BurlyWood
 			
 			UpdateParanState = mParanState

@@ -62,11 +62,7 @@ Public Class cls_printing
 
         mPrintDialogObj.Document = mPrintDocumentObj
 
-        Dim tempDialogResult As System.Windows.Forms.DialogResult
-
-        tempDialogResult = mPrintDialogObj.ShowDialog
-
-        If tempDialogResult = System.Windows.Forms.DialogResult.OK Then
+        If mPrintDialogObj.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 
             ' Zero tells PrintPage to rebuild the line array on the first page of this job.
             NumPagesPrinted = 0
@@ -126,14 +122,14 @@ Public Class cls_printing
                 strlength = Len(TempStr)
                 'Left is the single line
                 'Right is the rest of the string after the cr-lf
-                TempStr = Right(TempStr, CInt(strlength - Look4CrLf))
+                TempStr = Right(TempStr, strlength - Look4CrLf)
                 'Stores the line of text from the textbox
                 StrPosition = StrPosition + 1
                 ' The array is 1-based and index 0 stays unused. Each line keeps its trailing
                 ' vbLf: "ab" & vbLf & "cd" gives "ab" & vbLf at 1 and "cd" at 2, with 2 lines in
                 ' total.
-                ReDim Preserve PrintStrArr(CInt(StrPosition))
-                PrintStrArr(CInt(StrPosition)) = LineStr
+                ReDim Preserve PrintStrArr(StrPosition)
+                PrintStrArr(StrPosition) = LineStr
                 Look4CrLf = InStr(TempStr, vbLf)
             Loop
 
@@ -141,9 +137,9 @@ Public Class cls_printing
             StrPosition = StrPosition + 1
             ' The piece after the last vbLf is always added, so text ending in vbLf gets an empty
             ' last line.
-            ReDim Preserve PrintStrArr(CInt(StrPosition))
+            ReDim Preserve PrintStrArr(StrPosition)
 
-            PrintStrArr(CInt(StrPosition)) = TempStr
+            PrintStrArr(StrPosition) = TempStr
 
             StartPrintLine = 1
             TotalNumberLines = StrPosition
@@ -161,7 +157,7 @@ Public Class cls_printing
         '***** add the text to the page *****
 
         For i = (StartPrintLine) To (TotalNumberLines)
-            e.Graphics.DrawString(PrintStrArr(CInt(i)), mSourceRichTextBox.Font, System.Drawing.Brushes.Black, LeftMargin, CurrentYPosition)
+            e.Graphics.DrawString(PrintStrArr(i), mSourceRichTextBox.Font, System.Drawing.Brushes.Black, LeftMargin, CurrentYPosition)
             'increment the y location by the scaled height
             CurrentYPosition = CurrentYPosition + mSourceRichTextBox.Font.GetHeight(e.Graphics)
             'see if the y location is past the bottom of the page

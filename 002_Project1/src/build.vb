@@ -11,7 +11,6 @@ Module build
 		Dim DCLLineNdx As Short
 		Dim DCLObject As attributetypes.DCLObject
 		Dim NextDCLObject As attributetypes.DCLObject
-		Dim aComma As String
 		Dim action As String
 		Dim alignment As String
 		Dim allow_accept As String
@@ -82,7 +81,7 @@ Module build
 				Case "errtile", "ok_only", "ok_cancel", "ok_cancel_help", "ok_cancel_help_errtile", "ok_cancel_help_info", "spacer_0", "spacer_1"
 					InitialBufferObjectQty = InitialBufferObjectQty + 1
 					ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-					For aa = 1 To CInt(NonLayoutSpacerQty)
+					For aa = 1 To NonLayoutSpacerQty
 						variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 					Next aa
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & DCLObject.ComponentType & " ; "
@@ -103,7 +102,7 @@ Module build
 					NonLayoutSpacerQty = NonLayoutSpacerQty + 1
 					InitialBufferObjectQty = InitialBufferObjectQty + 1
 					ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-					For aa = 1 To CInt(NonLayoutSpacerQty)
+					For aa = 1 To NonLayoutSpacerQty
 						variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 					Next aa
 					' The leading colon and trailing brace produce a DCL anonymous tile such as "
@@ -156,7 +155,7 @@ Module build
 			If action <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				' Each attribute line gets one tab more than the depth count, which places it
@@ -168,7 +167,7 @@ Module build
 			If alignment <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "alignment = " & alignment & " ;"
@@ -177,7 +176,7 @@ Module build
 			If allow_accept <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "allow_accept = " & allow_accept & " ;"
@@ -186,7 +185,7 @@ Module build
 			If aspect_ratio <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "aspect_ratio = " & aspect_ratio & " ;"
@@ -195,7 +194,7 @@ Module build
 			If big_increment <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "big_increment = " & big_increment & " ;"
@@ -204,7 +203,7 @@ Module build
 			If children_alignment <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "children_alignment = " & children_alignment & " ;"
@@ -213,7 +212,7 @@ Module build
 			If children_fixed_height <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "children_fixed_height = " & children_fixed_height & " ;"
@@ -222,7 +221,7 @@ Module build
 			If children_fixed_width <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "children_fixed_width = " & children_fixed_width & " ;"
@@ -231,7 +230,7 @@ Module build
 			If color <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "color = " & color & " ;"
@@ -240,7 +239,7 @@ Module build
 			If edit_limit <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "edit_limit = " & edit_limit & " ;"
@@ -249,7 +248,7 @@ Module build
 			If edit_width <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "edit_width = " & edit_width & " ;"
@@ -258,7 +257,7 @@ Module build
 			If fixed_height <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "fixed_height = " & fixed_height & " ;"
@@ -267,7 +266,7 @@ Module build
 			If fixed_width <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "fixed_width = " & fixed_width & " ;"
@@ -276,7 +275,7 @@ Module build
 			If fixed_width_font <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "fixed_width_font = " & fixed_width_font & " ;"
@@ -285,7 +284,7 @@ Module build
 			If height <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "height = " & height & " ;"
@@ -294,7 +293,7 @@ Module build
 			If initial_focus <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "initial_focus = " & initial_focus & " ;"
@@ -303,7 +302,7 @@ Module build
 			If is_bold <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "is_bold = " & is_bold & " ;"
@@ -312,7 +311,7 @@ Module build
 			If is_cancel <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "is_cancel = " & is_cancel & " ;"
@@ -321,7 +320,7 @@ Module build
 			If is_default <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "is_default = " & is_default & " ;"
@@ -330,7 +329,7 @@ Module build
 			If is_enabled <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "is_enabled = " & is_enabled & " ;"
@@ -339,7 +338,7 @@ Module build
 			If is_tab_stop <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "is_tab_stop = " & is_tab_stop & " ;"
@@ -348,7 +347,7 @@ Module build
 			If key <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "key = " & key & " ;"
@@ -357,7 +356,7 @@ Module build
 			If label <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "label = " & label & " ;"
@@ -366,7 +365,7 @@ Module build
 			If layout <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "layout = " & layout & " ;"
@@ -375,7 +374,7 @@ Module build
 			If list <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "list = " & list & " ;"
@@ -384,7 +383,7 @@ Module build
 			If max_value <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "max_value = " & max_value & " ;"
@@ -393,7 +392,7 @@ Module build
 			If min_value <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "min_value = " & min_value & " ;"
@@ -402,7 +401,7 @@ Module build
 			If mnemonic <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "mnemonic = " & mnemonic & " ;"
@@ -411,7 +410,7 @@ Module build
 			If multiple_select <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "multiple_select = " & multiple_select & " ;"
@@ -420,7 +419,7 @@ Module build
 			If password_char <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "password_char = " & password_char & " ;"
@@ -429,7 +428,7 @@ Module build
 			If small_increment <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "small_increment = " & small_increment & " ;"
@@ -438,7 +437,7 @@ Module build
 			If tab_truncate <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "tab_truncate = " & tab_truncate & " ;"
@@ -447,18 +446,17 @@ Module build
 			If tabs <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "tabs = " & tabs & " ;"
 			End If
 			
 			If value <> "" Then
-				aComma = DCLObject.ComponentType
 				
 				' For a code line, value is pasted verbatim with no indentation and no "value ="
 				' wrapper. Every other type gets a normal attribute line.
-				Select Case aComma
+				Select Case ComponentType
 					Case "codeline"
 						' This overwrites the most recent line. That is the blank slot reserved
 						' above only when no earlier attribute of this object added a line.
@@ -466,7 +464,7 @@ Module build
 					Case Else
 						InitialBufferObjectQty = InitialBufferObjectQty + 1
 						ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-						For aa = 1 To CInt(NonLayoutSpacerQty)
+						For aa = 1 To NonLayoutSpacerQty
 							variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 						Next aa
 						variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "value = " & value & " ;"
@@ -476,7 +474,7 @@ Module build
 			If width <> "" Then
 				InitialBufferObjectQty = InitialBufferObjectQty + 1
 				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To CInt(NonLayoutSpacerQty)
+				For aa = 1 To NonLayoutSpacerQty
 					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
 				Next aa
 				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "width = " & width & " ;"
@@ -529,7 +527,7 @@ Module build
 				
 				' One unindented "}" is written per open container. Depth is not reduced here
 				' because nothing follows.
-				For JJ = 1 To CInt(NextQualityNdx)
+				For JJ = 1 To NextQualityNdx
 					InitialBufferObjectQty = InitialBufferObjectQty + 1
 					ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
 					variables.DCLLines(InitialBufferObjectQty) = "}"

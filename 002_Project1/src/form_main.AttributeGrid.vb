@@ -22,7 +22,7 @@ Partial Friend Class form_main
         Dim rowCounter As Int16
         Dim columnCounter As Int16
         Dim componentCounter As Int16 = 0
-        rowCounter = CInt(fgData.Row)
+        rowCounter = fgData.Row
         'determine the type of object based on the DCL Objects Array at current pointer
         columnCounter = 1
         ' Only columns 1 to 31 are searched for the tile's type. If none matches, componentCounter
@@ -220,7 +220,7 @@ Partial Friend Class form_main
         ElseIf dropDownFlag = True Then
             fgData.Text = textDropDown.Text
         End If
-        Dim myRow As Int16 = CInt(fgData.Row)
+        Dim myRow As Int16 = fgData.Row
         ' An empty cell skips the quoting and is stored empty.
         If fgData.Text = vbNullString Then
 
@@ -228,17 +228,17 @@ Partial Friend Class form_main
             'add quotes if needed
             If AttributeTipsArray(myRow - 1).Paranthesis = True Then
                 'make sure that field is paranthesized
-                Dim qPos As Int16 = InStr(fgData.Text, Chr(34))
+                Dim qPos As Int16 = InStr(fgData.Text, ControlChars.Quote)
                 ' A quote anywhere counts as already quoted. Only text with no quote is wrapped:
                 ' abc becomes "abc", but ab"c is kept as typed.
                 If qPos <> 0 Then
                 Else
                     'missing quote, add to data
-                    fgData.Text = Chr(34) & fgData.Text & Chr(34)
+                    fgData.Text = ControlChars.Quote & fgData.Text & ControlChars.Quote
                 End If
             Else
                 'make sure that field is not paranthesized
-                Dim qPos As Int16 = InStr(fgData.Text, Chr(34))
+                Dim qPos As Int16 = InStr(fgData.Text, ControlChars.Quote)
                 ' Rows that must not be quoted have every quote removed before storing.
                 If qPos <> 0 Then
                     'is quote
@@ -257,7 +257,7 @@ Partial Friend Class form_main
                             'quote is not at end of string, join the text on either side of it
                             strWork = Strings.Left(strWork, tempPos - 1) & Strings.Right(strWork, lPos - tempPos)
                         End If
-                        tempPos = InStr(strWork, Chr(34))
+                        tempPos = InStr(strWork, ControlChars.Quote)
                     Loop
                     fgData.Text = strWork
                 End If
@@ -373,7 +373,7 @@ Partial Friend Class form_main
         Select Case KeyAscii
             Case 13, 19
                 'move down one tile
-                Dim myRow As Int16 = CInt(fgData.Row)
+                Dim myRow As Int16 = fgData.Row
                 'data pane
                 If myRow < fgData.Rows - 1 Then
                     fgData.Row = myRow + 1
@@ -391,7 +391,7 @@ Partial Friend Class form_main
         Select Case KeyAscii
             Case 13, 19
                 'move down one tile
-                Dim myRow As Int16 = CInt(fgData.Row)
+                Dim myRow As Int16 = fgData.Row
                 'data pane
                 If myRow < fgData.Rows - 1 Then
                     fgData.Row = myRow + 1
@@ -409,13 +409,13 @@ Partial Friend Class form_main
         Select Case eventArgs.keyAscii
             Case 13, 19
                 'move down one tile
-                Dim myRow As Int16 = CInt(fgData.Row)
+                Dim myRow As Int16 = fgData.Row
                 'data pane
                 If myRow < fgData.Rows - 1 Then
                     fgData.Row = myRow + 1
                 End If
             Case 18
-                Dim myRow As Int16 = CInt(fgData.Row)
+                Dim myRow As Int16 = fgData.Row
                 'data pane
                 If myRow > 1 Then
                     fgData.Row = myRow - 1
@@ -428,8 +428,7 @@ Partial Friend Class form_main
     ''' and an unlisted tag does nothing.
     ''' </summary>
     Private Sub ToolBar_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar.ButtonClick
-        Dim adder As String = e.Button.Tag
-        Select Case adder
+        Select Case e.Button.Tag
             Case "codeline"
                 addTile("codeline")
             Case "boxed_column"

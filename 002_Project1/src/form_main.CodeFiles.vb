@@ -151,14 +151,13 @@ Partial Friend Class form_main
 
 
     Private Sub mnuLispParanBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLispParanBack.Click
-        Dim chekerror As Short
 
         ' The current index is passed with True before moving and the new index with False after.
         ' 1 is passed for the LISP box and 2 for the DCL box. This handler applies no lower bound
         ' to the index.
-        chekerror = ParanthesisCheck(rtb_lispcode, parenIndex, True, 1)
+        ParanthesisCheck(rtb_lispcode, parenIndex, True, 1)
         parenIndex = parenIndex - 1
-        chekerror = ParanthesisCheck(rtb_lispcode, parenIndex, False, 1)
+        ParanthesisCheck(rtb_lispcode, parenIndex, False, 1)
 
     End Sub
 
@@ -167,26 +166,23 @@ Partial Friend Class form_main
     End Sub
 
     Private Sub mnuBuildBraceChkStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBuildBraceChkStart.Click
-        Dim chekerror As Short
         ' Start resets braceIndex to 0. Next and Back step from here.
         braceIndex = 0
-        chekerror = ParanthesisCheck(rtb_code, braceIndex, False, 2)
+        ParanthesisCheck(rtb_code, braceIndex, False, 2)
     End Sub
 
     Private Sub mnuBuildBraceChkNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBuildBraceChkNext.Click
-        Dim chekerror As Short
 
-        chekerror = ParanthesisCheck(rtb_code, braceIndex, True, 2)
+        ParanthesisCheck(rtb_code, braceIndex, True, 2)
         braceIndex = braceIndex + 1
-        chekerror = ParanthesisCheck(rtb_code, braceIndex, False, 2)
+        ParanthesisCheck(rtb_code, braceIndex, False, 2)
 
     End Sub
     Private Sub mnuBuildBraceChkBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBuildBraceChkBack.Click
-        Dim chekerror As Short
 
-        chekerror = ParanthesisCheck(rtb_code, braceIndex, True, 2)
+        ParanthesisCheck(rtb_code, braceIndex, True, 2)
         braceIndex = braceIndex - 1
-        chekerror = ParanthesisCheck(rtb_code, braceIndex, False, 2)
+        ParanthesisCheck(rtb_code, braceIndex, False, 2)
     End Sub
 
     Private Sub mnuBuildBraceChkClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuBuildBraceChkClear.Click

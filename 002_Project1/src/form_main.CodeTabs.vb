@@ -11,7 +11,7 @@ Partial Friend Class form_main
         Dim keyname As String
         ' Only tab 0 and tab 1 are handled. Other tabs leave the toolbar and workspace as they
         ' were.
-        Select Case CShort(tab_right.SelectedIndex)
+        Select Case tab_right.SelectedIndex
             Case 0
                 ToolBar.Enabled = True
                 fgDataCellLeft()
@@ -85,18 +85,16 @@ Partial Friend Class form_main
 
 
     Private Sub mnuLispParanStart_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuLispParanStart.Click
-        Dim a As Short
         parenIndex = 0
         ' The menu and the toolbar share parenIndex, so starting from one and stepping with the
         ' other continues the same walk through the script text.
-        a = mod_richtext.ParanthesisCheck(rtb_lispcode, parenIndex, False, 1)
+        mod_richtext.ParanthesisCheck(rtb_lispcode, parenIndex, False, 1)
     End Sub
 
     Private Sub mnuLispParanNext_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuLispParanNext.Click
-        Dim a As Short
-        a = mod_richtext.ParanthesisCheck(rtb_lispcode, parenIndex, True, 1)
+        mod_richtext.ParanthesisCheck(rtb_lispcode, parenIndex, True, 1)
         parenIndex = parenIndex + 1
-        a = mod_richtext.ParanthesisCheck(rtb_lispcode, parenIndex, False, 1)
+        mod_richtext.ParanthesisCheck(rtb_lispcode, parenIndex, False, 1)
     End Sub
 
     Private Sub rtb_lispcode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rtb_lispcode.TextChanged
@@ -119,7 +117,6 @@ Partial Friend Class form_main
     End Sub
 
     Private Sub tb_alisp_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tb_alisp.ButtonClick
-        Dim returnvalue As Short
         Dim myprint As cls_printing
         ' Button tags are compared in lower case, so the case of a tag in the designer does not
         ' matter. A tag not listed here does nothing.
@@ -131,18 +128,18 @@ Partial Friend Class form_main
             Case "paranstart"
 
                 parenIndex = 0
-                returnvalue = mod_richtext.ParanthesisCheck(rtb_lispcode, parenIndex, False, 1)
+                mod_richtext.ParanthesisCheck(rtb_lispcode, parenIndex, False, 1)
 
             Case "parannext"
                 ' The True call is made at the old index before it moves, and the False call at
                 ' the new one. The same order is used for the back step and for braces.
-                returnvalue = mod_richtext.ParanthesisCheck(rtb_lispcode, parenIndex, True, 1)
+                mod_richtext.ParanthesisCheck(rtb_lispcode, parenIndex, True, 1)
                 parenIndex = parenIndex + 1
-                returnvalue = mod_richtext.ParanthesisCheck(rtb_lispcode, parenIndex, False, 1)
+                mod_richtext.ParanthesisCheck(rtb_lispcode, parenIndex, False, 1)
             Case "paranback"
-                returnvalue = mod_richtext.ParanthesisCheck(rtb_lispcode, parenIndex, True, 1)
+                mod_richtext.ParanthesisCheck(rtb_lispcode, parenIndex, True, 1)
                 parenIndex = parenIndex - 1
-                returnvalue = mod_richtext.ParanthesisCheck(rtb_lispcode, parenIndex, False, 1)
+                mod_richtext.ParanthesisCheck(rtb_lispcode, parenIndex, False, 1)
             Case "printlisp"
                 myprint = New cls_printing
                 myprint.GoPrint(rtb_lispcode)
@@ -193,16 +190,14 @@ Partial Friend Class form_main
     Private Sub tb_codeline_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tb_codeline.KeyPress
         ' Enter is swallowed because each codeline tile holds exactly one line. Setting Handled
         ' stops the newline from reaching the text box.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             MsgBox("Returns are not allowed.  Use another 'codeline' element for another line.", MsgBoxStyle.OkOnly, "No Returns Allowed")
             e.Handled = True
         End If
     End Sub
 
     Private Sub mnuInsertCodeline_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuInsertCodeline.Click
-        Dim TileName As String
-        TileName = "codeline"
-        add.addTile(TileName)
+        add.addTile("codeline")
     End Sub
 
 
@@ -260,7 +255,7 @@ Partial Friend Class form_main
         If LispFileInfo.FileAndPathStr = "" Then
             ' ShowDialog returns DialogResult.OK as 1. Cancelling or choosing no name leaves the
             ' path empty and exits without saving.
-            If fileSaver.ShowDialog() = 1 And Len(fileSaver.FileName) <> 0 Then
+            If fileSaver.ShowDialog() = DialogResult.OK And Len(fileSaver.FileName) <> 0 Then
                 Dim myfile As String
                 myfile = fileSaver.FileName
                 LispFileInfo.FileNameStr = getFileNameFromFullPath(myfile)
@@ -294,7 +289,7 @@ Partial Friend Class form_main
         fileSaver.Filter = "DCL Files (*.dcl)|*.dcl|All Files (*.*)|*.*" 'Parameters for saving file dialog
         fileSaver.DefaultExt = ".dcl"  'the default file extension
         If DCLFileInfo.FileAndPathStr = "" Then
-            If fileSaver.ShowDialog() = 1 And Len(fileSaver.FileName) <> 0 Then
+            If fileSaver.ShowDialog() = DialogResult.OK And Len(fileSaver.FileName) <> 0 Then
                 Dim myFile As String
                 myFile = fileSaver.FileName
                 DCLFileInfo.FileNameStr = getFileNameFromFullPath(myFile)
@@ -325,7 +320,7 @@ Partial Friend Class form_main
         fileSaver.Filter = "RichText Files (*.rtf)|*.rtf|All Files (*.*)|*.*" 'Parameters for saving file dialog
         fileSaver.DefaultExt = ".rtf"  'the default file extension
         If JNotesFileInfo.FileAndPathStr = "" Then
-            If fileSaver.ShowDialog() = 1 And Len(fileSaver.FileName) <> 0 Then
+            If fileSaver.ShowDialog() = DialogResult.OK And Len(fileSaver.FileName) <> 0 Then
                 Dim myfile As String
                 myfile = fileSaver.FileName
                 JNotesFileInfo.FileNameStr = getFileNameFromFullPath(myfile)
@@ -357,7 +352,6 @@ Partial Friend Class form_main
     End Sub
 
     Private Sub tb_dclcode_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tb_dclcode.ButtonClick
-        Dim ReturnVal As Short
         Dim myprint As cls_printing
         Select Case LCase(e.Button.Tag)
             Case "pastecommand"
@@ -366,15 +360,15 @@ Partial Friend Class form_main
                 braceIndex = 0
                 ' The last argument is 2 here and 1 for the script editor. braceIndex is kept
                 ' apart from parenIndex, so each editor keeps its own position.
-                ReturnVal = ParanthesisCheck(rtb_code, braceIndex, False, 2)
+                ParanthesisCheck(rtb_code, braceIndex, False, 2)
             Case "bracenext"
-                ReturnVal = ParanthesisCheck(rtb_code, braceIndex, True, 2)
+                ParanthesisCheck(rtb_code, braceIndex, True, 2)
                 braceIndex = braceIndex + 1
-                ReturnVal = ParanthesisCheck(rtb_code, braceIndex, False, 2)
+                ParanthesisCheck(rtb_code, braceIndex, False, 2)
             Case "braceback"
-                ReturnVal = ParanthesisCheck(rtb_code, braceIndex, True, 2)
+                ParanthesisCheck(rtb_code, braceIndex, True, 2)
                 braceIndex = braceIndex - 1
-                ReturnVal = ParanthesisCheck(rtb_code, braceIndex, False, 2)
+                ParanthesisCheck(rtb_code, braceIndex, False, 2)
             Case "braceclear"
                 clearDCLFormatting()
             Case "builddcl"
@@ -499,7 +493,7 @@ Partial Friend Class form_main
         textInput.Top = textDropDown.Top
         ' FlexGrid reports CellHeight in twips, and the text box needs pixels. For example, 255
         ' twips at 96 DPI (15 twips per pixel) gives 17 pixels.
-        textInput.Height = CInt(VB6.TwipsToPixelsY(fgData.CellHeight))
+        textInput.Height = VB6.TwipsToPixelsY(fgData.CellHeight)
 
         textDropDown.Visible = False
         textInput.Visible = True
@@ -522,7 +516,7 @@ Partial Friend Class form_main
         Dim fileSaver As New SaveFileDialog
         fileSaver.Filter = "DCL Files (*.dcl)|*.dcl|All Files (*.*)|*.*" 'Parameters for saving file dialog
         fileSaver.DefaultExt = ".dcl"  'the default file extension
-        If fileSaver.ShowDialog() = 1 And Len(fileSaver.FileName) <> 0 Then
+        If fileSaver.ShowDialog() = DialogResult.OK And Len(fileSaver.FileName) <> 0 Then
             DCLFileInfo.FileAndPathStr = fileSaver.FileName
             DCLFileInfo.FileNameStr = getFileNameFromFullPath(fileSaver.FileName)
             DCLFileInfo.PathStr = getFilePathFromFullPath(fileSaver.FileName)
@@ -543,7 +537,7 @@ Partial Friend Class form_main
         fileSaver.Filter = "AutoLISP Files (*.lsp)|*.lsp|All Files (*.*)|*.*" 'Parameters for saving file dialog
         fileSaver.DefaultExt = ".lsp"  'the default file extension
 
-        If fileSaver.ShowDialog() = 1 And Len(fileSaver.FileName) <> 0 Then
+        If fileSaver.ShowDialog() = DialogResult.OK And Len(fileSaver.FileName) <> 0 Then
             myFile = fileSaver.FileName
             LispFileInfo.FileNameStr = getFileNameFromFullPath(myFile)
 
@@ -568,7 +562,7 @@ Partial Friend Class form_main
         fileSaver.Filter = "RichText Files (*.rtf)|*.rtf|All Files (*.*)|*.*" 'Parameters for saving file dialog
         fileSaver.DefaultExt = ".rtf"  'the default file extension
 
-        If fileSaver.ShowDialog() = 1 And Len(fileSaver.FileName) <> 0 Then
+        If fileSaver.ShowDialog() = DialogResult.OK And Len(fileSaver.FileName) <> 0 Then
             myFile = fileSaver.FileName
             JNotesFileInfo.FileNameStr = getFileNameFromFullPath(myFile)
 

@@ -441,10 +441,10 @@ Partial Friend Class form_main
     ''' </summary>
     Public Sub FileSaveAs()
 
-        Dim intAnswer As String
+        Dim intAnswer As MsgBoxResult
         ' Both sides go through CStr, so the comparison is between the same numeric text.
-        intAnswer = CStr(MsgBox("Would you like to save your existing file?", MsgBoxStyle.YesNo, "Save Existing File?"))
-        If intAnswer = CStr(MsgBoxResult.Yes) Then
+        intAnswer = MsgBox("Would you like to save your existing file?", MsgBoxStyle.YesNo, "Save Existing File?")
+        If intAnswer = MsgBoxResult.Yes Then
             FileSave()
         End If
         NewFlag = True

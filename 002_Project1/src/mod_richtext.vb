@@ -99,26 +99,21 @@ Module mod_richtext
         Dim curChar As String
         Dim lenOfCode As Integer
         Dim i As Integer
-        Dim multReturn As Short
         Dim numOfOpenParan As Short
         Dim foundFirstMatchFlag As Boolean
-        Dim myTrue As Boolean
         Dim myFont As Font
         Dim leftParan As String
         Dim rightParan As String
 
-        myTrue = True
-
         Select Case MatchChar
-            Case 1 'VDCL_HOT_TSTACK, ( or )
+            Case 1 '( or )
                 leftParan = "("
                 rightParan = ")"
-            Case 2 'VDCL_DHELP_TSTACK { or }
+            Case 2 '{ or }
                 leftParan = "{"
                 rightParan = "}"
         End Select
 
-        multReturn = startParanIndex
         foundFirstMatchFlag = False
         testString = inRichTextBox.Text
         lenOfCode = Len(testString)
@@ -135,9 +130,9 @@ Module mod_richtext
         ' found index plus 1 makes it both the next search start and this bracket's Mid position:
         ' for "a(b)" Find returns 1, and at i = 2 Mid gives "(".
         ' An index below 0 counts as the first opening paranthesis.
-        For counter As Integer = 0 To System.Math.Max(multReturn, 0)
+        For counter As Integer = 0 To System.Math.Max(startParanIndex, 0)
             'Find the next paranthesis
-            i = inRichTextBox.Find(leftParan, i, 0)
+            i = inRichTextBox.Find(leftParan, i, RichTextBoxFinds.None)
             If i < 0 Then
                 ParanthesisCheck = -1
                 Exit Function
@@ -161,7 +156,7 @@ Module mod_richtext
                         myFont = inRichTextBox.SelectionFont
                         If resetFlag = False Then
                             inRichTextBox.SelectionColor = System.Drawing.Color.Red
-                        ElseIf resetFlag = myTrue Then
+                        ElseIf resetFlag = True Then
                             inRichTextBox.SelectionColor = System.Drawing.Color.Black
                         End If
                         ' Bold is applied in both modes, so a reset turns the bracket black but
@@ -179,7 +174,7 @@ Module mod_richtext
                 myFont = inRichTextBox.SelectionFont
                 If resetFlag = False Then
                     inRichTextBox.SelectionColor = System.Drawing.Color.Red
-                ElseIf resetFlag = myTrue Then
+                ElseIf resetFlag = True Then
                     inRichTextBox.SelectionColor = System.Drawing.Color.Black
                 End If
                 inRichTextBox.SelectionFont = New System.Drawing.Font(myFont.FontFamily, myFont.Size, System.Drawing.FontStyle.Bold)
