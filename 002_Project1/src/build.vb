@@ -8,7 +8,7 @@ Module build
 	''' 32767 lines.
 	''' </summary>
 	Public Sub buildDCL()
-		Dim DCLLineNdx As Short
+		Dim DCLObjectNdx As Short
 		Dim DCLObject As attributetypes.DCLObject
 		Dim NextDCLObject As attributetypes.DCLObject
 		Dim action As String
@@ -48,14 +48,14 @@ Module build
 		Dim value As String
 		Dim width As String
 		Dim aa As Short
-		Dim curQualityNdx As Short
-		Dim NextQualityNdx As Short
-		Dim qualityarray() As Short ' EACH ITEM IS LAYER QTY STARTED
-		Dim qualityQty As Short ' = 0
+		Dim curOpenContainerNdx As Short
+		Dim NextOpenContainerNdx As Short
+		Dim openContainerArray() As Short ' the Index of each container still open
+		Dim openContainerQty As Short
 		Dim JJ As Short
-		Dim InitialBufferObjectQty As Short
-		Dim NonLayoutSpacerQty As Short
-		Dim CloseBracesOnly As Boolean
+		Dim DCLLineQty As Short
+		Dim IndentQty As Short
+		Dim OpensContainer As Boolean
 		Dim DCLObjectQty As Short
 		
 		' Clears any previous output. Slot 0 stays empty and the text starts at slot 1, so readers
@@ -65,8 +65,8 @@ Module build
 		DCLObjectQty = variables.DCLObjectQty
 		' Objects are read from index 1 to DCLObjectQty in order. Nesting comes only from that
 		' order and each object's Index, not from any parent link.
-		For DCLLineNdx = 1 To DCLObjectQty
-			DCLObject = variables.DCLObjectArray(DCLLineNdx)
+		For DCLObjectNdx = 1 To DCLObjectQty
+			DCLObject = variables.DCLObjectArray(DCLObjectNdx)
 			
 			'    SEE IF THE CURRENT LINE WILL GET TEXT AFTER A COMMA (IF LAYOUTING) OR
 			'    A SEMI WHEN FINISHED BUILDING THE STRING BELOW
@@ -79,37 +79,37 @@ Module build
 				' never go on the open-container stack. They are indented to the current depth
 				' without changing it.
 				Case "errtile", "ok_only", "ok_cancel", "ok_cancel_help", "ok_cancel_help_errtile", "ok_cancel_help_info", "spacer_0", "spacer_1"
-					InitialBufferObjectQty = InitialBufferObjectQty + 1
-					ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-					For aa = 1 To NonLayoutSpacerQty
-						variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+					DCLLineQty = DCLLineQty + 1
+					ReDim Preserve variables.DCLLines(DCLLineQty)
+					For aa = 1 To IndentQty
+						variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 					Next aa
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & DCLObject.ComponentType & " ; "
-					CloseBracesOnly = False
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & DCLObject.ComponentType & " ; "
+					OpensContainer = False
 				' A code line reserves an unindented, empty slot. A non-empty value later
 				' overwrites that slot with raw text.
 				Case "codeline" ' HERE IT WAS PREVIOUSLY SPACER_0
 					' NOTHING FROM "AFTER" PREVIOUS LINE SHOULD COME AFTER THIS
-					InitialBufferObjectQty = InitialBufferObjectQty + 1
-					ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-					variables.DCLLines(InitialBufferObjectQty) = ""
-					CloseBracesOnly = False
+					DCLLineQty = DCLLineQty + 1
+					ReDim Preserve variables.DCLLines(DCLLineQty)
+					variables.DCLLines(DCLLineQty) = ""
+					OpensContainer = False
 				Case Else
 					' Any other type opens a container. Depth is raised before the header is
 					' written, so the header sits one tab deeper than its parent and its
 					' attributes sit one more. Example: inside one open container, the new header
 					' gets 2 tabs and its attributes get 3.
-					NonLayoutSpacerQty = NonLayoutSpacerQty + 1
-					InitialBufferObjectQty = InitialBufferObjectQty + 1
-					ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-					For aa = 1 To NonLayoutSpacerQty
-						variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+					IndentQty = IndentQty + 1
+					DCLLineQty = DCLLineQty + 1
+					ReDim Preserve variables.DCLLines(DCLLineQty)
+					For aa = 1 To IndentQty
+						variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 					Next aa
 					' The leading colon and trailing brace produce a DCL anonymous tile such as "
 					' : row { ". The matching "}" comes from the stack logic at the end of this
 					' loop.
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & " : " & DCLObject.ComponentType & " { "
-					CloseBracesOnly = True
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & " : " & DCLObject.ComponentType & " { "
+					OpensContainer = True
 			End Select
 			
 			' Only action is trimmed below. Every other attribute is written as stored, so a value
@@ -153,303 +153,303 @@ Module build
 			' REALIGNED THESE IFS
 			action = Trim(action)
 			If action <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
 				' Each attribute line gets one tab more than the depth count, which places it
 				' under its header. Attributes are written in this fixed order no matter how they
 				' were entered.
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "action = " & action & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "action = " & action & " ;"
 			End If
 			
 			If alignment <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "alignment = " & alignment & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "alignment = " & alignment & " ;"
 			End If
 			
 			If allow_accept <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "allow_accept = " & allow_accept & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "allow_accept = " & allow_accept & " ;"
 			End If
 			
 			If aspect_ratio <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "aspect_ratio = " & aspect_ratio & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "aspect_ratio = " & aspect_ratio & " ;"
 			End If
 			
 			If big_increment <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "big_increment = " & big_increment & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "big_increment = " & big_increment & " ;"
 			End If
 			
 			If children_alignment <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "children_alignment = " & children_alignment & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "children_alignment = " & children_alignment & " ;"
 			End If
 			
 			If children_fixed_height <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "children_fixed_height = " & children_fixed_height & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "children_fixed_height = " & children_fixed_height & " ;"
 			End If
 			
 			If children_fixed_width <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "children_fixed_width = " & children_fixed_width & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "children_fixed_width = " & children_fixed_width & " ;"
 			End If
 			
 			If color <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "color = " & color & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "color = " & color & " ;"
 			End If
 			
 			If edit_limit <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "edit_limit = " & edit_limit & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "edit_limit = " & edit_limit & " ;"
 			End If
 			
 			If edit_width <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "edit_width = " & edit_width & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "edit_width = " & edit_width & " ;"
 			End If
 			
 			If fixed_height <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "fixed_height = " & fixed_height & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "fixed_height = " & fixed_height & " ;"
 			End If
 			
 			If fixed_width <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "fixed_width = " & fixed_width & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "fixed_width = " & fixed_width & " ;"
 			End If
 			
 			If fixed_width_font <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "fixed_width_font = " & fixed_width_font & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "fixed_width_font = " & fixed_width_font & " ;"
 			End If
 			
 			If height <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "height = " & height & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "height = " & height & " ;"
 			End If
 			
 			If initial_focus <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "initial_focus = " & initial_focus & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "initial_focus = " & initial_focus & " ;"
 			End If
 			
 			If is_bold <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "is_bold = " & is_bold & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "is_bold = " & is_bold & " ;"
 			End If
 			
 			If is_cancel <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "is_cancel = " & is_cancel & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "is_cancel = " & is_cancel & " ;"
 			End If
 			
 			If is_default <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "is_default = " & is_default & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "is_default = " & is_default & " ;"
 			End If
 			
 			If is_enabled <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "is_enabled = " & is_enabled & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "is_enabled = " & is_enabled & " ;"
 			End If
 			
 			If is_tab_stop <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "is_tab_stop = " & is_tab_stop & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "is_tab_stop = " & is_tab_stop & " ;"
 			End If
 			
 			If key <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "key = " & key & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "key = " & key & " ;"
 			End If
 			
 			If label <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "label = " & label & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "label = " & label & " ;"
 			End If
 			
 			If layout <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "layout = " & layout & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "layout = " & layout & " ;"
 			End If
 			
 			If list <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "list = " & list & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "list = " & list & " ;"
 			End If
 			
 			If max_value <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "max_value = " & max_value & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "max_value = " & max_value & " ;"
 			End If
 			
 			If min_value <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "min_value = " & min_value & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "min_value = " & min_value & " ;"
 			End If
 			
 			If mnemonic <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "mnemonic = " & mnemonic & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "mnemonic = " & mnemonic & " ;"
 			End If
 			
 			If multiple_select <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "multiple_select = " & multiple_select & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "multiple_select = " & multiple_select & " ;"
 			End If
 			
 			If password_char <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "password_char = " & password_char & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "password_char = " & password_char & " ;"
 			End If
 			
 			If small_increment <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "small_increment = " & small_increment & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "small_increment = " & small_increment & " ;"
 			End If
 			
 			If tab_truncate <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "tab_truncate = " & tab_truncate & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "tab_truncate = " & tab_truncate & " ;"
 			End If
 			
 			If tabs <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "tabs = " & tabs & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "tabs = " & tabs & " ;"
 			End If
 			
 			If value <> "" Then
@@ -460,80 +460,80 @@ Module build
 					Case "codeline"
 						' This overwrites the most recent line. That is the blank slot reserved
 						' above only when no earlier attribute of this object added a line.
-						variables.DCLLines(InitialBufferObjectQty) = value
+						variables.DCLLines(DCLLineQty) = value
 					Case Else
-						InitialBufferObjectQty = InitialBufferObjectQty + 1
-						ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-						For aa = 1 To NonLayoutSpacerQty
-							variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+						DCLLineQty = DCLLineQty + 1
+						ReDim Preserve variables.DCLLines(DCLLineQty)
+						For aa = 1 To IndentQty
+							variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 						Next aa
-						variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "value = " & value & " ;"
+						variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "value = " & value & " ;"
 				End Select
 			End If
 			
 			If width <> "" Then
-				InitialBufferObjectQty = InitialBufferObjectQty + 1
-				ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-				For aa = 1 To NonLayoutSpacerQty
-					variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab
+				DCLLineQty = DCLLineQty + 1
+				ReDim Preserve variables.DCLLines(DCLLineQty)
+				For aa = 1 To IndentQty
+					variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab
 				Next aa
-				variables.DCLLines(InitialBufferObjectQty) = variables.DCLLines(InitialBufferObjectQty) & vbTab & "width = " & width & " ;"
+				variables.DCLLines(DCLLineQty) = variables.DCLLines(DCLLineQty) & vbTab & "width = " & width & " ;"
 			End If
 			
 			' Closing depends on the next object. The last object is handled in the Else branch,
 			' because there is no next Index to compare against.
-			If DCLLineNdx < variables.DCLObjectQty Then
-				NextDCLObject = variables.DCLObjectArray(DCLLineNdx + 1)
-				' The stack holds the Index of every container still open. qualityarray(0) is
+			If DCLObjectNdx < variables.DCLObjectQty Then
+				NextDCLObject = variables.DCLObjectArray(DCLObjectNdx + 1)
+				' The stack holds the Index of every container still open. openContainerArray(0) is
 				' never pushed, so it keeps the Short default of 0.
-				If CloseBracesOnly = True Then
-					NextQualityNdx = NextQualityNdx + 1
-					ReDim Preserve qualityarray(NextQualityNdx)
-					qualityarray(NextQualityNdx) = DCLObject.Index
+				If OpensContainer = True Then
+					NextOpenContainerNdx = NextOpenContainerNdx + 1
+					ReDim Preserve openContainerArray(NextOpenContainerNdx)
+					openContainerArray(NextOpenContainerNdx) = DCLObject.Index
 				End If
 				
-				qualityQty = NextQualityNdx
+				openContainerQty = NextOpenContainerNdx
 				' A nonzero Short counts as True here, so this block is skipped while no container
 				' is open.
-				If qualityQty Then
+				If openContainerQty Then
 					
 					' The stack is walked from the top down. Example: the stack holds Index values
 					' 1 and 2 and the next element has Index 2. The Index-2 container is closed
 					' with one "}", depth drops from 2 to 1, and the Index-1 container stays open.
-					For curQualityNdx = qualityQty To 0 Step -1
+					For curOpenContainerNdx = openContainerQty To 0 Step -1
 						' A container closes when the next element's Index is not greater than its
 						' own, meaning the next element is a sibling or an outer item rather than
 						' a child. The loop also reaches slot 0.
-						If qualityarray(curQualityNdx) >= NextDCLObject.Index Then
-							InitialBufferObjectQty = InitialBufferObjectQty + 1
-							ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-							variables.DCLLines(InitialBufferObjectQty) = "}"
-							NextQualityNdx = NextQualityNdx - 1
-							NonLayoutSpacerQty = NonLayoutSpacerQty - 1
+						If openContainerArray(curOpenContainerNdx) >= NextDCLObject.Index Then
+							DCLLineQty = DCLLineQty + 1
+							ReDim Preserve variables.DCLLines(DCLLineQty)
+							variables.DCLLines(DCLLineQty) = "}"
+							NextOpenContainerNdx = NextOpenContainerNdx - 1
+							IndentQty = IndentQty - 1
 						End If
-					Next curQualityNdx
+					Next curOpenContainerNdx
 					' Closed entries are dropped only by shrinking the count, never by removing a
 					' specific slot. This assumes every closed entry sits at the top, which holds
 					' while Index values increase from the bottom of the stack upward.
-					ReDim Preserve qualityarray(NextQualityNdx)
-				End If ' qualityqty
+					ReDim Preserve openContainerArray(NextOpenContainerNdx)
+				End If ' openContainerQty
 			Else
 				' NEED TO ADD CLOSING BRACES HERE DUH
-				If CloseBracesOnly = True Then
-					NextQualityNdx = NextQualityNdx + 1
-					ReDim Preserve qualityarray(NextQualityNdx)
-					qualityarray(NextQualityNdx) = DCLObject.Index
+				If OpensContainer = True Then
+					NextOpenContainerNdx = NextOpenContainerNdx + 1
+					ReDim Preserve openContainerArray(NextOpenContainerNdx)
+					openContainerArray(NextOpenContainerNdx) = DCLObject.Index
 				End If
 				
 				' One unindented "}" is written per open container. Depth is not reduced here
 				' because nothing follows.
-				For JJ = 1 To NextQualityNdx
-					InitialBufferObjectQty = InitialBufferObjectQty + 1
-					ReDim Preserve variables.DCLLines(InitialBufferObjectQty)
-					variables.DCLLines(InitialBufferObjectQty) = "}"
+				For JJ = 1 To NextOpenContainerNdx
+					DCLLineQty = DCLLineQty + 1
+					ReDim Preserve variables.DCLLines(DCLLineQty)
+					variables.DCLLines(DCLLineQty) = "}"
 				Next JJ
 			End If
-		Next DCLLineNdx
+		Next DCLObjectNdx
 		
 	End Sub
 	
