@@ -6,7 +6,6 @@ Partial Friend Class form_main
 
     Private Sub tab_right_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tab_right.SelectedIndexChanged
         Dim elementIndex1 As Short
-        Dim initializeWorkspaceFlag As Boolean
         Dim newElement As Short
         Dim keyname As String
         ' Only tab 0 and tab 1 are handled. Other tabs leave the toolbar and workspace as they
@@ -56,7 +55,7 @@ Partial Friend Class form_main
                     tb_codeline.Visible = False
                     tb_codeline.SendToBack()
                     'FillAttributegrid
-                    initializeWorkspaceFlag = FillAttributeList(DCLObjectArray(newElement))
+                    FillAttributeList(DCLObjectArray(newElement))
                 End If
                 DCLObjectCurrent = newElement
                 ' The toolbar stays disabled while attributes are shown and is enabled again only
@@ -426,7 +425,7 @@ Partial Friend Class form_main
             Case "savevdcl"
                 FileSave()
             Case "openvdcl"
-                FileOpen_Renamed()
+                FileOpenProject()
         End Select
     End Sub
     Private Sub mnuJNotesNew_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuJNotesNew.Click

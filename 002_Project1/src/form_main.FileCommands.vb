@@ -234,7 +234,7 @@ Partial Friend Class form_main
     ''' Reads a .vdcl file line by line and rebuilds the object array and the tree. Cancelling the
     ''' file dialog returns before any state changes.
     ''' </summary>
-    Public Sub FileOpen_Renamed()
+    Public Sub FileOpenProject()
 
         Dim dlgFileInfo As New OpenFileDialog
 
@@ -316,7 +316,7 @@ Partial Friend Class form_main
                         FileClose(intFileHandle)
                     Catch
                         ErrorClass.ErrDescription = Err.Description
-                        ErrorClass.ErrIntSource = Me.Name & ":FileOpen_Renamed"
+                        ErrorClass.ErrIntSource = Me.Name & ":FileOpenProject"
                         ErrorClass.ErrNumber = Err.Number
                         ErrorClass.ErrSource = Err.Source
                         ErrorClass.ThrowError()

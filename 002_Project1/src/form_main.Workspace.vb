@@ -14,9 +14,9 @@ Partial Friend Class form_main
     ''' </summary>
     Sub initializeWorkSpace()
 
-        Dim an_x As Short
-        Dim row_height As Short
-        Dim tw As Short
+        Dim leftPaneWidth As Short
+        Dim leftPaneLeft As Short
+        Dim twipsPerPixel As Short
         ' The z-order is set before displayNA is hidden. When it is shown later, it stays behind
         ' tb_codeline if tb_codeline is visible, and in front otherwise.
         If tb_codeline.Visible = True Then
@@ -87,24 +87,24 @@ Partial Friend Class form_main
 
         ' TwipsPerPixelX returns a Single and is rounded into a Short here: 15 at 96 DPI, 12 at
         ' 120 DPI.
-        tw = VB6.TwipsPerPixelX()
+        twipsPerPixel = VB6.TwipsPerPixelX()
 
         'Coordinates have been saved earlier but here they are more or less recalculated.
 
 
         ' this is a multiplier to normalize the twips per pixel values
-        row_height = 1200 / tw
+        leftPaneLeft = 1200 / twipsPerPixel
 
 
         ' The left pane ends 1700 twips short of ToolBar, divided by twips per pixel. For example,
         ' ToolBar.Left of 800 pixels at 15 twips per pixel gives (12000 - 1700) / 15, about 687,
         ' stored in a Short.
-        an_x = (VB6.PixelsToTwipsX(ToolBar.Left) - 1700) / tw
+        leftPaneWidth = (VB6.PixelsToTwipsX(ToolBar.Left) - 1700) / twipsPerPixel
 
-        tab_left.Left = (VB6.TwipsToPixelsX(row_height))
+        tab_left.Left = (VB6.TwipsToPixelsX(leftPaneLeft))
         tab_left.Top = tb_main.Top + tb_main.Height
         tab_left.Height = ClientSize.Height - tab_left.Top
-        tab_left.Width = an_x
+        tab_left.Width = leftPaneWidth
 
         tvDCLLarge.Left = 0
         tvDCLLarge.Top = 0
@@ -181,7 +181,7 @@ Partial Friend Class form_main
     End Sub
 
     Public Sub mnuFileOpen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFileOpen.Click
-        FileOpen_Renamed()
+        FileOpenProject()
     End Sub
 
     Public Sub mnuFileSave_Popup(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFileSave.Popup
