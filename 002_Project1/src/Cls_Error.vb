@@ -49,7 +49,7 @@ Public Class cls_error
 	
 	Public Sub ThrowError()
 		
-		Dim tempDCLFileName, tempDCLFilePath As String
+		Dim errorMessage, logFolder As String
         Dim tempFileNum As Integer
 
 		'** open the error form, set the error message label/string and output the error to the **
@@ -59,24 +59,24 @@ Public Class cls_error
 		
 		' One message is built here and used for both the form label and the log, so both show the
 		' same text.
-		tempDCLFileName = "An error has occured.  Following is the information on " & _
+		errorMessage = "An error has occured.  Following is the information on " & _
 		"the error:" & vbNewLine & "Error Number: " & Convert.ToString(mErrNumber) & _
 		vbNewLine & "Error Description: " & mErrDescription & _
 		vbNewLine & "Error Source: " & mErrSource & " (" & mErrIntSource & ")"
 
-		errorNotify.display_errormsg.Text = tempDCLFileName
+		errorNotify.display_errormsg.Text = errorMessage
 		
 		'*** Log the error ***
 		tempFileNum = FreeFile
 		
 		' The log name is appended with no separator, so this path must already end in one.
-		tempDCLFilePath = getFilePathFromFullPath(System.Reflection.Assembly.GetExecutingAssembly.Location)
+		logFolder = getFilePathFromFullPath(System.Reflection.Assembly.GetExecutingAssembly.Location)
 		
 		' Every failure while logging is swallowed, so a log that cannot be written never stops
 		' the error form from showing.
 		Try
-			FileOpen(tempFileNum, tempDCLFilePath & "vdcl_err.log", OpenMode.Append, OpenAccess.Write)
-			WriteLine(tempFileNum, tempDCLFileName)
+			FileOpen(tempFileNum, logFolder & "vdcl_err.log", OpenMode.Append, OpenAccess.Write)
+			WriteLine(tempFileNum, errorMessage)
 			' Each log entry is three lines: the message, the time, then a blank line.
 			WriteLine(tempFileNum, Convert.ToString(Now))
 			WriteLine(tempFileNum, "")

@@ -135,18 +135,17 @@ Module subs
 	''' </summary>
 	Public Function InsertObjectTV(ByRef inDCLObjectTV As attributetypes.DCLObject) As Boolean
 		 'Key for Node
-		Dim nodeName As Object
+		Dim nodeKey As Object
 		 'parent of node to insert
 		Dim parentNodeKey As Object
 		 'Image to be used
-		Dim ms As String
-		Dim parentNodeName As String
+		Dim imageName As String
+		Dim objectName As String
 		Dim lObject As MSComctlLib.Node
 		
 		
-		' parentNodeName holds the object's own Name, not its parent's. It becomes the node's
-		' text.
-		parentNodeName = inDCLObjectTV.Name
+		' The object's own name becomes the node's text.
+		objectName = inDCLObjectTV.Name
 		' The marker "**none**" means the object has no parent, so it becomes a root node.
 		If inDCLObjectTV.ParentName = "**none**" Then
 			parentNodeKey = ""
@@ -154,26 +153,26 @@ Module subs
 			parentNodeKey = inDCLObjectTV.ParentName
 		End If
 		
-        nodeName = inDCLObjectTV.KeyName
-        ms = inDCLObjectTV.ImageName
+        nodeKey = inDCLObjectTV.KeyName
+        imageName = inDCLObjectTV.ImageName
         Dim lComponent As String
         lComponent = inDCLObjectTV.ComponentType
 		
 		If parentNodeKey = "" Then
 			' A root add is not wrapped in Try, so a failure here goes straight to the caller.
-			lObject = form_main.DefInstance.tvTiles.Nodes.Add(, , nodeName, parentNodeName, ms)
+			lObject = form_main.DefInstance.tvTiles.Nodes.Add(, , nodeKey, objectName, imageName)
 			' The text given to Add is replaced so the tree shows the name followed by its
 			' component type, e.g. "ok_button  (button)".
-			lObject.Text = parentNodeName & "  (" & lComponent & ")"
+			lObject.Text = objectName & "  (" & lComponent & ")"
 			lObject.EnsureVisible()
 		Else
 			'Try to add the sub node where indicated by the user
 			Try
                 ' The parent is looked up by its key. A failed add, such as one with an unknown
                 ' parent key, is handed to ErrorClass with this routine named as the source.
-                lObject = form_main.DefInstance.tvTiles.Nodes.Add(parentNodeKey, MSComctlLib.TreeRelationshipConstants.tvwChild, nodeName, parentNodeName, ms)
+                lObject = form_main.DefInstance.tvTiles.Nodes.Add(parentNodeKey, MSComctlLib.TreeRelationshipConstants.tvwChild, nodeKey, objectName, imageName)
 
-                lObject.Text = parentNodeName & "  (" & lComponent & ")"
+                lObject.Text = objectName & "  (" & lComponent & ")"
 				
 				lObject.EnsureVisible()
 			Catch 

@@ -40,8 +40,8 @@ Module tvDisplayLarge
 			' so it has to match what other objects hold in ParentName.
 			dKey = qDCLObjectTV.KeyName
 			imageName = qDCLObjectTV.ImageName
-			Dim DVC_Type As String
-			DVC_Type = qDCLObjectTV.ComponentType
+			Dim componentType As String
+			componentType = qDCLObjectTV.ComponentType
 			' add to the tree view control
 			If ParentName = "" Then
 				' add to root
@@ -54,7 +54,7 @@ Module tvDisplayLarge
 				With Node1
 					' The shown text adds the component type after two spaces, e.g. "ok
 					' (button)"; Add was given only the name.
-					.Text = dName & "  (" & DVC_Type & ")"
+					.Text = dName & "  (" & componentType & ")"
 					' EnsureVisible expands every ancestor and scrolls to the node, so after
 					' filling, the branch of every added node is open.
 					.EnsureVisible()
@@ -68,7 +68,7 @@ Module tvDisplayLarge
 					Node2 = form_main.DefInstance.tvDCLLarge.Nodes.Add(relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Image:=imageName, Text:=dName, key:=dKey, relative:=ParentName)
 					' set up the node
 					With Node2
-						.Text = dName & "  (" & DVC_Type & ")"
+						.Text = dName & "  (" & componentType & ")"
 						.EnsureVisible()
 					End With
 				Catch
@@ -90,7 +90,7 @@ Module tvDisplayLarge
 		' The component's own node must already be in the tree, because every attribute node names
 		' it as its relative.
 		Dim key As Object
-		Dim ImageName As Object
+		Dim attrKey As Object
 		Dim element As Object
 		Dim Node1 As MSComctlLib.Node
 		' Each attribute node is keyed by the component key followed by the attribute name, e.g.
@@ -102,252 +102,252 @@ Module tvDisplayLarge
 		' because any specific attribute is a part of the parent
 		' component.
 		If inDCLObjectAtt.action <> "" Then
-			' ImageName is passed as Key, not as Image, so attribute nodes carry no picture. An
+			' Attribute nodes are given a key and no image, so they carry no picture. An
 			' empty value adds no node. Attribute children appear in the fixed order of these
 			' checks, not the order they had in the definition.
-			ImageName = key & "action"
+			attrKey = key & "action"
 			element = "action = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			' The value is appended after Add, giving e.g. "label = OK"; Add itself only received
 			' the "label = " prefix.
 			Node1.Text = element & inDCLObjectAtt.action
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.alignment <> "" Then
-			ImageName = key & "alignment"
+			attrKey = key & "alignment"
 			element = "alignment = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.alignment
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.allow_accept <> "" Then
-			ImageName = key & "allow_accept"
+			attrKey = key & "allow_accept"
 			element = "allow_accept = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.allow_accept
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.aspect_ratio <> "" Then
-			ImageName = key & "aspect_ratio"
+			attrKey = key & "aspect_ratio"
 			element = "aspect_ratio = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.aspect_ratio
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.big_increment <> "" Then
-			ImageName = key & "big_increment"
+			attrKey = key & "big_increment"
 			element = "big_increment = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.big_increment
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.children_alignment <> "" Then
-			ImageName = key & "children_alignment"
+			attrKey = key & "children_alignment"
 			element = "children_alignment = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.children_alignment
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.children_fixed_height <> "" Then
-			ImageName = key & "children_fixed_height"
+			attrKey = key & "children_fixed_height"
 			element = "children_fixed_height = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.children_fixed_height
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.children_fixed_width <> "" Then
-			ImageName = key & "children_fixed_width"
+			attrKey = key & "children_fixed_width"
 			element = "children_fixed_width = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.children_fixed_width
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.color <> "" Then
-			ImageName = key & "color"
+			attrKey = key & "color"
 			element = "color = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.color
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.edit_limit <> "" Then
-			ImageName = key & "edit_limit"
+			attrKey = key & "edit_limit"
 			element = "edit_limit = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.edit_limit
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.edit_width <> "" Then
-			ImageName = key & "edit_width"
+			attrKey = key & "edit_width"
 			element = "edit_width = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.edit_width
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.fixed_height <> "" Then
-			ImageName = key & "fixed_height"
+			attrKey = key & "fixed_height"
 			element = "fixed_height = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.fixed_height
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.fixed_width <> "" Then
-			ImageName = key & "fixed_width"
+			attrKey = key & "fixed_width"
 			element = "fixed_width = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.fixed_width
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.fixed_width_font <> "" Then
-			ImageName = key & "fixed_width_font"
+			attrKey = key & "fixed_width_font"
 			element = "fixed_width_font = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.fixed_width_font
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.height <> "" Then
-			ImageName = key & "height"
+			attrKey = key & "height"
 			element = "height = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.height
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.initial_focus <> "" Then
-			ImageName = key & "initial_focus"
+			attrKey = key & "initial_focus"
 			element = "initial_focus = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.initial_focus
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.is_bold <> "" Then
-			ImageName = key & "is_bold"
+			attrKey = key & "is_bold"
 			element = "is_bold = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.is_bold
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.is_cancel <> "" Then
-			ImageName = key & "is_cancel"
+			attrKey = key & "is_cancel"
 			element = "is_cancel = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.is_cancel
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.is_default <> "" Then
-			ImageName = key & "is_default"
+			attrKey = key & "is_default"
 			element = "is_default = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.is_default
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.is_enabled <> "" Then
-			ImageName = key & "is_enabled"
+			attrKey = key & "is_enabled"
 			element = "is_enabled = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.is_enabled
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.is_tab_stop <> "" Then
-			ImageName = key & "is_tab_stop"
+			attrKey = key & "is_tab_stop"
 			element = "is_tab_stop = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.is_tab_stop
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.key <> "" Then
-			ImageName = key & "key"
+			attrKey = key & "key"
 			element = "key = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.key
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.label <> "" Then
-			ImageName = key & "label"
+			attrKey = key & "label"
 			element = "label = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.label
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.layout <> "" Then
-			ImageName = key & "layout"
+			attrKey = key & "layout"
 			element = "layout = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.layout
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.list <> "" Then
-			ImageName = key & "list"
+			attrKey = key & "list"
 			element = "list = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.list
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.max_value <> "" Then
-			ImageName = key & "max_value"
+			attrKey = key & "max_value"
 			element = "max_value = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.max_value
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.min_value <> "" Then
-			ImageName = key & "min_value"
+			attrKey = key & "min_value"
 			element = "min_value = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.min_value
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.mnemonic <> "" Then
-			ImageName = key & "mnemonic"
+			attrKey = key & "mnemonic"
 			element = "mnemonic = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.mnemonic
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.multiple_select <> "" Then
-			ImageName = key & "multiple_select"
+			attrKey = key & "multiple_select"
 			element = "multiple_select = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.multiple_select
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.password_char <> "" Then
-			ImageName = key & "password_char"
+			attrKey = key & "password_char"
 			element = "password_char = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.password_char
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.small_increment <> "" Then
-			ImageName = key & "small_increment"
+			attrKey = key & "small_increment"
 			element = "small_increment = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.small_increment
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.tab_truncate <> "" Then
-			ImageName = key & "tab_truncate"
+			attrKey = key & "tab_truncate"
 			element = "tab_truncate = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.tab_truncate
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.tabs <> "" Then
-			ImageName = key & "tabs"
+			attrKey = key & "tabs"
 			element = "tabs = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.tabs
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.value <> "" Then
-			ImageName = key & "value"
+			attrKey = key & "value"
 			element = "value = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.value
 			Node1.EnsureVisible()
 		End If
 		If inDCLObjectAtt.width <> "" Then
-			ImageName = key & "width"
+			attrKey = key & "width"
 			element = "width = "
-			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=ImageName, Text:=element)
+			Node1 = form_main.DefInstance.tvDCLLarge.Nodes.Add(Relative:=key, Relationship:=MSComctlLib.TreeRelationshipConstants.tvwChild, Key:=attrKey, Text:=element)
 			Node1.Text = element & inDCLObjectAtt.width
 			Node1.EnsureVisible()
 		End If
