@@ -299,7 +299,7 @@ Module add
 	''' depth and parent.
 	''' </summary>
 	Public Sub TileEditDelete()
-		Dim parentKey As String
+		Dim selectedKey As String
 		Dim parentName As String
 		Dim successful As Boolean
 		Dim longCounter1 As Short
@@ -307,14 +307,14 @@ Module add
 		Dim objIndex3 As Short
 		
 		Try
-			parentKey = form_main.DefInstance.tvTiles.SelectedItem.Key
+			selectedKey = form_main.DefInstance.tvTiles.SelectedItem.Key
 		Catch
 			MsgBox("You must select a tile to delete.", MsgBoxStyle.OKOnly, "Tile Selection Required")
 			Exit Sub
 		End Try
 		
 		For longCounter1 = 1 To DCLObjectQty
-			If DCLObjectArray(longCounter1).KeyName = parentKey Then
+			If DCLObjectArray(longCounter1).KeyName = selectedKey Then
 				objIndex1 = longCounter1
 				Exit For
 			End If
@@ -383,13 +383,13 @@ Module add
 		Dim currObjectIndex As Short
 		Dim newObjectIndex As Short
 		Dim DeletedIndex As Short
-		Dim parentKey As String
+		Dim selectedKey As String
 		Dim anotherNodeKey As String
 		Dim aNode As MSComctlLib.Node
 		Dim parentNode, movedTileSiblingNode As MSComctlLib.Node
 		
 		Try
-			parentKey = form_main.DefInstance.tvTiles.SelectedItem.Key
+			selectedKey = form_main.DefInstance.tvTiles.SelectedItem.Key
 		Catch
 			MsgBox("You must select a tile to move.", MsgBoxStyle.OKOnly, "Tile Selection Required")
 			Exit Sub
@@ -398,7 +398,7 @@ Module add
 		aNode = form_main.DefInstance.tvTiles.SelectedItem
 		'Object used to find the objectkey of the node to be moved
 		For count = 1 To DCLObjectQty
-			If DCLObjectArray(count).KeyName = parentKey Then
+			If DCLObjectArray(count).KeyName = selectedKey Then
 				currObjectIndex = count
 				Exit For
 			End If
@@ -577,7 +577,7 @@ Module add
 	''' rows keep their order; only depths and the parent change.
 	''' </summary>
 	Public Sub tileEditMoveRight()
-		Dim parentKey As String
+		Dim selectedKey As String
 		Dim index As Short
 		Dim successful As Boolean
 		Dim difference As Short
@@ -585,14 +585,14 @@ Module add
 		Dim movedObject As attributetypes.DCLObject
 		
 		Try
-			parentKey = form_main.DefInstance.tvTiles.SelectedItem.Key
+			selectedKey = form_main.DefInstance.tvTiles.SelectedItem.Key
 		Catch
 			MsgBox("You must select a tile to move.", MsgBoxStyle.OKOnly, "Tile Selection Required")
 			Exit Sub
 		End Try
 		
 		For index = 1 To DCLObjectQty
-			If DCLObjectArray(index).KeyName = parentKey Then
+			If DCLObjectArray(index).KeyName = selectedKey Then
 				objIndex1 = index
 				Exit For
 			End If
@@ -679,10 +679,10 @@ Module add
 		Dim aNodeKey As String
 		Dim aNode As MSComctlLib.Node
 		
-		Dim parentKey As String
+		Dim selectedKey As String
 		
 		Try
-			parentKey = form_main.DefInstance.tvTiles.SelectedItem.Key
+			selectedKey = form_main.DefInstance.tvTiles.SelectedItem.Key
 		Catch
 			MsgBox("You must select a tile to move.", MsgBoxStyle.OKOnly, "Tile Selection Required")
 			Exit Sub
@@ -691,14 +691,14 @@ Module add
 		' Object used to find the objectkey and name of the node to be moved
 		movedObjectSibling = form_main.DefInstance.tvTiles.SelectedItem.LastSibling
 		For index = 1 To DCLObjectQty
-			If DCLObjectArray(index).KeyName = parentKey Then
+			If DCLObjectArray(index).KeyName = selectedKey Then
 				objIndex1 = index
 				Exit For
 			End If
 		Next index
 		' objIndex1 now contains the index of the object to be moved
 		
-		If movedObjectSibling.Key = parentKey Then
+		If movedObjectSibling.Key = selectedKey Then
 			MsgBox("This tile can not move any further down.", MsgBoxStyle.OKOnly, "Can Not Move")
 			Exit Sub
 		End If
@@ -800,10 +800,10 @@ Module add
 		Dim movedObjectSibling As MSComctlLib.Node
 		Dim aNode As MSComctlLib.Node
 		
-		Dim parentKey As String
+		Dim selectedKey As String
 		
 		Try
-			parentKey = form_main.DefInstance.tvTiles.SelectedItem.Key
+			selectedKey = form_main.DefInstance.tvTiles.SelectedItem.Key
 		Catch
 			MsgBox("You must select a tile to move.", MsgBoxStyle.OKOnly, "Tile Selection Required")
 			Exit Sub
@@ -814,14 +814,14 @@ Module add
 		
 		' use objectkey to find the object in the objectarray
 		For index = 1 To DCLObjectQty
-			If DCLObjectArray(index).KeyName = parentKey Then
+			If DCLObjectArray(index).KeyName = selectedKey Then
 				objIndex1 = index
 				Exit For
 			End If
 		Next index
 		' objIndex1 now contains the index of the object to be moved
 		' IF A: there are no siblings before the selected node
-		If movedObjectSibling.Key = parentKey Then
+		If movedObjectSibling.Key = selectedKey Then
 			MsgBox("This tile can not move any further up.", MsgBoxStyle.OKOnly, "Can Not Move")
 			Exit Sub
 		End If
@@ -834,7 +834,7 @@ Module add
 			'if it's the last object on the tree, then look to the next node, usually a sibling of the selected
 			'but probably a parent.
 			objIndex2 = DCLObjectQty + 1
-		ElseIf movedObjectSibling.Key = parentKey Then
+		ElseIf movedObjectSibling.Key = selectedKey Then
 			'if it doesn't have siblings, then it has children.
 			'look to the next index location for the next sibling.
 			For index = objIndex1 To DCLObjectQty
@@ -919,18 +919,18 @@ Module add
 	''' </summary>
 	Public Sub TileEditCopy()
 		Dim index As Short
-		Dim parentKey As String
+		Dim selectedKey As String
 		Dim ObjectIndex As Short
 		
 		Try
-			parentKey = form_main.DefInstance.tvTiles.SelectedItem.Key
+			selectedKey = form_main.DefInstance.tvTiles.SelectedItem.Key
 		Catch
 			MsgBox("You must select a tile to copy.", MsgBoxStyle.OKOnly, "Tile Selection Required")
 			Exit Sub
 		End Try
 		' find the object of the selected node
 		For index = 1 To DCLObjectQty
-			If DCLObjectArray(index).KeyName = parentKey Then
+			If DCLObjectArray(index).KeyName = selectedKey Then
 				ObjectIndex = index
 				Exit For
 			End If
