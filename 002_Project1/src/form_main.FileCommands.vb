@@ -203,12 +203,11 @@ Partial Friend Class form_main
         DCLObjectArray(1).value = DialogName
 
         ' Fills components necessary to frmattrib on the VisualDCL.cdl form screen
-        Dim foundError As Boolean
         ' The attributes are filled before the object is inserted in the tree.
-        foundError = FillAttributeList(DCLObjectArray(1))
+        FillAttributeList(DCLObjectArray(1))
 
         ' Add new object above component that it is selected under
-        foundError = InsertObjectTV(DCLObjectArray(1))
+        InsertObjectTV(DCLObjectArray(1))
         '
         ' add a dialog tile as well ---------------------------------------
         '
@@ -222,10 +221,10 @@ Partial Friend Class form_main
         DCLObjectArray(2).ImageName = "dialog"
 
         ' Fills components necessary to frmattrib on the VisualDCL.cdl form screen
-        foundError = FillAttributeList(DCLObjectArray(2))
+        FillAttributeList(DCLObjectArray(2))
 
         ' Add new object above component that it is selected under
-        foundError = InsertObjectTV(DCLObjectArray(2))
+        InsertObjectTV(DCLObjectArray(2))
 
         tvDisplayLarge.tvDisplayLargeSub() ' fix scroll on display screen
 

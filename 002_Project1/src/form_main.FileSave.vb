@@ -11,20 +11,15 @@ Partial Friend Class form_main
 
 
     Public Sub FileSave()
-        ' NewFlag is compared against this True value, so NewFlag being True means the project has
-        ' never been written to disk.
-        Dim flagNew As Boolean = True
-
         'FileSave saves the current project and all of the objects it contains
-        'If flagNew is true, then prompt for save to disk
+        'If NewFlag is true, the project has never been written to disk, so prompt for a file
         Dim fileNum As Short
         Dim fileDiag As SaveFileDialog = New SaveFileDialog
         Dim objCnt As Long
         Dim tempStr As String
         Dim nameStr As String
         Dim indexSize As Short
-        Dim tempPathArr() As Integer
-        If NewFlag = flagNew Then
+        If NewFlag = True Then
             'File has never been saved
             'The saved project file may be named differently than the projectname
             ' However: The DCL dialog will be wrapped up with the VDCL project name
@@ -113,11 +108,7 @@ Partial Friend Class form_main
                 PrintLine(fileNum, DCLObjectArray(objCnt).width)
             Next objCnt
 
-            ReDim tempPathArr(0)
-            tempPathArr(0) = fileNum
-            ' FileClose takes an array of file numbers, so the single number is wrapped in a
-            ' one-element array.
-            FileClose(tempPathArr)
+            FileClose(fileNum)
 
             'Save the VVP file's name and path
             ProjName = nameStr
@@ -223,9 +214,7 @@ Partial Friend Class form_main
                 PrintLine(fileNum, DCLObjectArray(objCnt).width)
             Next objCnt
 
-            ReDim tempPathArr(0)
-            tempPathArr(0) = fileNum
-            FileClose(tempPathArr)
+            FileClose(fileNum)
         End If
     End Sub
 End Class
