@@ -19,7 +19,7 @@ Public Class cls_xml
 		
 		Dim contextIndexNum As Long						'** This is the number used to track the loopup index for the array structure		**
 		
-		Dim nodeDataIndex As CTDataDataIndex			'** index to the commandTip array and when to save data to		**
+		Dim nodeDataIndex As CTDataIndex			'** index to the commandTip array and when to save data to		**
 		
 		'** Load the Lisp Commands Tips XML file **
 		'*****************************************
@@ -58,25 +58,25 @@ Public Class cls_xml
 						Case "quick_context"
 							'** This is the start of a new external command for the DCL-Maker v1 lisp function context sensitive help **
 							contextIndexNum = contextIndexNum + 1
-							nodeDataIndex = CTDataDataIndex.SetAsNone
+							nodeDataIndex = CTDataIndex.SetAsNone
 							
 							ReDim Preserve CommandTips(contextIndexNum)
 						Case "command"
 							'** Start of the Commmand Data for the command (this is the command directon name itself)
 							'** It was not node 0 because this includes node 0 and 2 nodes it contains
 							'*** Set variable to track when to save text input into the command tips array
-							nodeDataIndex = CTDataDataIndex.StrCommand
+							nodeDataIndex = CTDataIndex.StrCommand
 						Case "description"
-							nodeDataIndex = CTDataDataIndex.StrDescription
+							nodeDataIndex = CTDataIndex.StrDescription
 						Case "lengthydescrip"
-							nodeDataIndex = CTDataDataIndex.StrLengthyDescrip
+							nodeDataIndex = CTDataIndex.StrLengthyDescrip
 						Case "commandsyntax"
-							nodeDataIndex = CTDataDataIndex.StrCommandSyntax
+							nodeDataIndex = CTDataIndex.StrCommandSyntax
 						' Any other element stops storage, so its text is not written into the
 						' current entry.
 						Case Else
 							'** Other name of nodes should not interfere with what is being stored in data **
-							nodeDataIndex = CTDataDataIndex.SetAsNone
+							nodeDataIndex = CTDataIndex.SetAsNone
 					End Select
 				' Text goes to the field of the last known element opened. A repeated field within
 				' one entry keeps its last value.
@@ -84,13 +84,13 @@ Public Class cls_xml
 					'** THis node is the for the text data of each node.
 					
 					Select Case nodeDataIndex
-						Case CTDataDataIndex.StrCommand
+						Case CTDataIndex.StrCommand
 							CommandTips(contextIndexNum).CommandName = xmlNodeReader1.Value
-						Case CTDataDataIndex.StrDescription
+						Case CTDataIndex.StrDescription
 							CommandTips(contextIndexNum).DescriptionStr = xmlNodeReader1.Value
-						Case CTDataDataIndex.StrLengthyDescrip
+						Case CTDataIndex.StrLengthyDescrip
 							CommandTips(contextIndexNum).LengthyDescription = xmlNodeReader1.Value
-						Case CTDataDataIndex.StrCommandSyntax
+						Case CTDataIndex.StrCommandSyntax
 							CommandTips(contextIndexNum).CommandSyntax = xmlNodeReader1.Value
 					End Select
 			End Select
@@ -100,7 +100,7 @@ Public Class cls_xml
 	''' <summary>
 	''' SetAsNone is 0, the default, so nothing is stored until a known element opens.
 	''' </summary>
-	Private Enum CTDataDataIndex
+	Private Enum CTDataIndex
 		SetAsNone = 0
 		StrCommand = 1
 		StrDescription = 2
@@ -174,7 +174,7 @@ Public Class cls_xml
 
         Dim contextIndexNum As Long						'** This is the number used to track the loopup index for the array structure		**
 
-        Dim nodeDataIndex As CTDataDataIndex			'** index to the commandTip array and when to save data to		**
+        Dim nodeDataIndex As CTDataIndex			'** index to the commandTip array and when to save data to		**
 
         '** Load the DCL Commands Tips XML file **
         '*****************************************
@@ -209,35 +209,35 @@ Public Class cls_xml
                         Case "quick_context"
                             '** This is the start of a new external command for the DCL-Maker v1 lisp function context sensitive help **
                             contextIndexNum = contextIndexNum + 1
-                            nodeDataIndex = CTDataDataIndex.SetAsNone
+                            nodeDataIndex = CTDataIndex.SetAsNone
 
                             ReDim Preserve DCLCommandTips(contextIndexNum)
                         Case "command"
                             '** Start of the Commmand Data for the command (this is the command directon name itself)
                             '** It was not node 0 because this includes node 0 and 2 nodes it contains
                             '*** Set variable to track when to save text input into the command tips array
-                            nodeDataIndex = CTDataDataIndex.StrCommand
+                            nodeDataIndex = CTDataIndex.StrCommand
                         Case "description"
-                            nodeDataIndex = CTDataDataIndex.StrDescription
+                            nodeDataIndex = CTDataIndex.StrDescription
                         Case "lengthydescrip"
-                            nodeDataIndex = CTDataDataIndex.StrLengthyDescrip
+                            nodeDataIndex = CTDataIndex.StrLengthyDescrip
                         Case "commandsyntax"
-                            nodeDataIndex = CTDataDataIndex.StrCommandSyntax
+                            nodeDataIndex = CTDataIndex.StrCommandSyntax
                         Case Else
                             '** Other name of nodes should not interfere with what is being stored in data **
-                            nodeDataIndex = CTDataDataIndex.SetAsNone
+                            nodeDataIndex = CTDataIndex.SetAsNone
                     End Select
                 Case Xml.XmlNodeType.Text
                     '** THis node is the for the text data of each node.
 
                     Select Case nodeDataIndex
-                        Case CTDataDataIndex.StrCommand
+                        Case CTDataIndex.StrCommand
                             DCLCommandTips(contextIndexNum).CommandName = xmlNodeReader1.Value
-                        Case CTDataDataIndex.StrDescription
+                        Case CTDataIndex.StrDescription
                             DCLCommandTips(contextIndexNum).DescriptionStr = xmlNodeReader1.Value
-                        Case CTDataDataIndex.StrLengthyDescrip
+                        Case CTDataIndex.StrLengthyDescrip
                             DCLCommandTips(contextIndexNum).LengthyDescription = xmlNodeReader1.Value
-                        Case CTDataDataIndex.StrCommandSyntax
+                        Case CTDataIndex.StrCommandSyntax
                             DCLCommandTips(contextIndexNum).CommandSyntax = xmlNodeReader1.Value
                     End Select
             End Select
